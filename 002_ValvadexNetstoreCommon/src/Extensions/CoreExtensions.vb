@@ -220,7 +220,8 @@ Public Module CoreExtensions
         Else
 
             'convert the string to native Byte array
-            Dim bytes() As Byte = Encoding.GetEncoding("Cyrillic").GetBytes(source)
+            ' Mono's "Cyrillic" encoder has no best-fit mapping: marks are split off and dropped first.
+            Dim bytes() As Byte = Encoding.GetEncoding("Cyrillic").GetBytes(Regex.Replace(source.Normalize(NormalizationForm.FormD), "\p{Mn}", String.Empty))
 
             'convert returns the string
             Return Encoding.ASCII.GetString(bytes)

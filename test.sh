@@ -1,0 +1,16 @@
+#!/usr/bin/env bash
+# Builds the solution and runs the tests under Mono; the last line is "N passed, N failed".
+set -u
+cd "$(dirname "$0")"
+export MONO_IOMAP=all
+dotnet build ValvadexNetstore.slnx -nologo -v q >build.log 2>&1 || { grep -E "error" build.log | sort -u | head -50; echo "0 passed, 1 failed"; exit 1; }
+runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
+mono "$runner" tests/bin/Debug/net48/Valvadex.Netstore.Tests.dll -noshadow -parallel none | tee test.log
+rc=${PIPESTATUS[0]}
+total=$(grep -oE "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+" test.log | tail -1)
+t=$(echo "$total" | sed -E 's/Total: ([0-9]+), Errors: ([0-9]+), Failed: ([0-9]+)/\1/')
+e=$(echo "$total" | sed -E 's/Total: ([0-9]+), Errors: ([0-9]+), Failed: ([0-9]+)/\2/')
+f=$(echo "$total" | sed -E 's/Total: ([0-9]+), Errors: ([0-9]+), Failed: ([0-9]+)/\3/')
+[ -n "$total" ] || { t=0; e=1; f=0; }
+echo "$((t - f)) passed, $((f + e)) failed"
+[ "$rc" -eq 0 ] && [ "$((f + e))" -eq 0 ]

@@ -1,0 +1,54 @@
+Imports Valvadex.Netstore.Common
+Imports Valvadex.Netstore.Common.Extensions
+
+Public Class CoreExtensionsTests
+
+    <Fact>
+    Public Sub StringJobs()
+        Assert.Equal("a b c", "a<b>b</b>c".RemoveHtmlTags())
+        Assert.Equal("cafe-com-acucar-2", "Café <b>com</b> açúcar 2!".ConvertToSearchEngineFriendly())
+        Assert.Equal("Sao Joao acao", "São João ação".RemoveAccents())
+        Assert.Equal("1123456789", "(11) 2345-6789".ExtractNumbers())
+        Assert.Equal("cba", "abc".InverseOrder())
+        Assert.Equal("Maria", "Maria da Silva".FirstName())
+        Assert.Equal(String.Empty, CStr(Nothing).RemoveHtmlTags())
+    End Sub
+
+    <Fact>
+    Public Sub ValidationJobs()
+        Assert.True("cliente@loja.com.br".IsValidEmail())
+        Assert.False("cliente@loja".IsValidEmail())
+        Assert.True("111.444.777-35".IsValidCpf())
+        Assert.False("111.444.777-36".IsValidCpf())
+        Assert.True("(011) 1234-5678".IsValidBrazilianPhoneNumber())
+        Assert.False("11 1234-5678".IsValidBrazilianPhoneNumber())
+        Assert.True("4111 1111 1111 1111".IsValidCreditCard())
+        Assert.False("4111 1111-1111 1111".IsValidCreditCard())
+        Assert.True("union select x".IsSqlInjection())
+        Assert.True("12345".IsDigitsOnly())
+        Assert.False("12a45".IsDigitsOnly())
+    End Sub
+
+End Class
+
+Public Class EncryptionAndHashTests
+
+    <Fact>
+    Public Sub EncryptThenDecryptReturnsTheText()
+        Dim secret As String = EncryptDecrypt.Encrypt(Config.Key, "cartão 4111")
+        Assert.NotEqual("cartão 4111", secret)
+        Assert.Equal("cartão 4111", EncryptDecrypt.Decrypt(Config.Key, secret))
+        Assert.ThrowsAny(Of Security.Cryptography.CryptographicException)(Function() EncryptDecrypt.Decrypt("outra senha", secret))
+    End Sub
+
+    <Fact>
+    Public Sub KnownInputsGiveTheirDigests()
+        Assert.Equal("qZk+NkcGgWq6PiVxeFDCbJzQ2J0=", Hash.SHA1("abc", False))
+        Assert.Equal("ungWv48Bz+pBQUDeXa4iI7ADYaOWF3qctBD/YfIAFa0=", Hash.SHA256("abc", False))
+        Assert.Equal("kAFQmDzST7DWlj99KOF/cg==", Hash.MD5("abc", False))
+        Assert.Equal("kAFQmDzST7DWlj99KOF/cg==", EncryptDecrypt.MD5("abc"))
+        Assert.Equal("6b4146516d447a53543744576c6a39394b4f462f63673d3d", Hash.MD5("abc", True))
+        Assert.Equal(String.Empty, Hash.SHA512(String.Empty, False))
+    End Sub
+
+End Class
