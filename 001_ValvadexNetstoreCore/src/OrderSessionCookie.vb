@@ -54,7 +54,7 @@ Public NotInheritable Class OrderSessionCookie
 
         ' Cookie names come from the lojaID app setting, which must exist. A setting of "12"
         ' gives "12SID" for the order and "12PID" for the part number.
-        pedidoKeyCookie = String.Format(Globalization.CultureInfo.InvariantCulture, "{0}SID", ConfigurationManager.AppSettings("lojaID").ToString())
+        pedidoKeyCookie = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}SID", ConfigurationManager.AppSettings("lojaID").ToString())
 
         ' Recuperando o pedido via Cookie
         If (HttpContext.Current.Request.Cookies.Get(pedidoKeyCookie) IsNot Nothing) Then
@@ -78,7 +78,7 @@ Public NotInheritable Class OrderSessionCookie
 
         Else
             ' Recupera o PartNumber de outra forma
-            partNumberKeyCookie = String.Format(Globalization.CultureInfo.InvariantCulture, "{0}PID", ConfigurationManager.AppSettings("lojaID").ToString())
+            partNumberKeyCookie = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}PID", ConfigurationManager.AppSettings("lojaID").ToString())
 
             If (HttpContext.Current.Request.Cookies.Get(partNumberKeyCookie) IsNot Nothing) Then
                 Dim cookie As HttpCookie

@@ -91,6 +91,34 @@ Public Class OrderManager
 
 	End Sub
 
+    ''' <summary>
+    ''' Recupera o pedido pelo seu código (nsvw_PedidoRecuperar).
+    ''' </summary>
+    Public Shared Sub Recover(ByVal orderGuid As String)
+        m_ErrorMessage = String.Empty
+
+        Using dc As NetstoreObjectsDataContext = New NetstoreObjectsDataContext()
+            Try
+                Dim pedidoCodigo As New Guid(orderGuid)
+                Dim pedido As nsvw_PedidoRecuperar = (From p In dc.nsvw_PedidoRecuperars Where p.pedidoCodigo = pedidoCodigo Select p).FirstOrDefault()
+                If pedido IsNot Nothing Then
+                    m_orderID = pedido.pedidoID
+                    m_orderGuid = pedido.pedidoCodigo.ToString()
+                    m_pedidoCodigoTemp = pedido.pedidoCodigoTemp
+                    m_customerID = pedido.clienteID
+                    m_customerAccessControler = If(pedido.clienteAccessControler.HasValue, pedido.clienteAccessControler.Value.ToString(), String.Empty)
+                    m_orderFinished = pedido.pedidoPagtoFinalizado
+                Else
+                    m_ErrorMessage = "Pedido não localizado."
+                End If
+            Catch ex As Exception
+                m_ErrorMessage = "Erro ao recuperar pedido."
+                ErrorSignal.FromCurrentContext().Raise(ex)
+            End Try
+        End Using
+
+    End Sub
+
 	''' <summary>
 	''' Verifica se todos os itens do pedido foram finalizados
 	''' </summary>
