@@ -88,8 +88,9 @@ CREATE OR REPLACE FUNCTION dbo.isnull(anycompatible, anycompatible) RETURNS anyc
     LANGUAGE sql IMMUTABLE AS $$ SELECT coalesce($1, $2) $$;
 CREATE OR REPLACE FUNCTION dbo.len(text) RETURNS integer
     LANGUAGE sql IMMUTABLE STRICT AS $$ SELECT length(rtrim($1, ' ')) $$;
+-- text counts as nvarchar (2 bytes a character): LINQ tests DATALENGTH(@p) / 2 = 0 for nvarchar parameters
 CREATE OR REPLACE FUNCTION dbo.datalength(text) RETURNS integer
-    LANGUAGE sql IMMUTABLE STRICT AS $$ SELECT octet_length($1) $$;
+    LANGUAGE sql IMMUTABLE STRICT AS $$ SELECT 2 * length($1) $$;
 CREATE OR REPLACE FUNCTION dbo.datalength(bytea) RETURNS integer
     LANGUAGE sql IMMUTABLE STRICT AS $$ SELECT octet_length($1) $$;
 CREATE OR REPLACE FUNCTION dbo.charindex(sub text, s text) RETURNS integer
