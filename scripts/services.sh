@@ -41,10 +41,9 @@ start_postgres() {
     NETSTORE_PG_DIR="$(mktemp -d /tmp/netstore-pg.XXXXXX)"
     export NETSTORE_PG_DIR
     chmod 755 "$NETSTORE_PG_DIR"
-    [ "$(id -u)" = 0 ] && chown postgres: "$NETSTORE_PG_DIR"
     local pwfile="$NETSTORE_PG_DIR/pw"
     echo postgres > "$pwfile"
-    [ "$(id -u)" = 0 ] && chown postgres: "$pwfile"
+    if [ "$(id -u)" = 0 ]; then chown -R postgres: "$NETSTORE_PG_DIR"; fi
     _as_pg "$NETSTORE_PG_BIN/initdb" -D "$NETSTORE_PG_DIR/data" -U postgres --pwfile="$pwfile" -A scram-sha-256 \
         -E UTF8 --locale=C.UTF-8 >"$NETSTORE_PG_DIR/initdb.log" 2>&1 \
         || { cat "$NETSTORE_PG_DIR/initdb.log" >&2; return 1; }
@@ -87,14 +86,14 @@ start_standin() {
 
 stop_services() {
     if [ -n "${NETSTORE_STANDIN_PID:-}" ]; then
-        kill "$NETSTORE_STANDIN_PID" 2>/dev/null
-        wait "$NETSTORE_STANDIN_PID" 2>/dev/null
+        kill "$NETSTORE_STANDIN_PID" 2>/dev/null || true
+        wait "$NETSTORE_STANDIN_PID" 2>/dev/null || true
         NETSTORE_STANDIN_PID=
     fi
     if [ -n "${NETSTORE_PG_DIR:-}" ] && [ -d "$NETSTORE_PG_DIR" ]; then
         if [ -n "${NETSTORE_PG_PID:-}" ] && kill -0 "$NETSTORE_PG_PID" 2>/dev/null; then
             _as_pg "$NETSTORE_PG_BIN/pg_ctl" -D "$NETSTORE_PG_DIR/data" -m fast -w -t 30 stop >/dev/null 2>&1 \
-                || kill "$NETSTORE_PG_PID" 2>/dev/null
+                || kill "$NETSTORE_PG_PID" 2>/dev/null || true
         fi
         rm -rf "$NETSTORE_PG_DIR"
         NETSTORE_PG_DIR=

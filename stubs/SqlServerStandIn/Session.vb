@@ -151,7 +151,6 @@ Friend NotInheritable Class Session
     End Sub
 
     Private Function Login(data As Byte()) As Boolean
-        Dim r = New TdsReader(data)
         Dim requested = BitConverter.ToInt32(data, 8)
         Dim field = Function(at As Integer) As String
                         Dim ib = BitConverter.ToUInt16(data, at)

@@ -349,6 +349,7 @@ Friend Module TSql
                             Case "TRANCOUNT" : t(i) = R(ctx.TranCount.ToString(CultureInfo.InvariantCulture))
                             Case "SPID" : t(i) = R(ctx.Spid.ToString(CultureInfo.InvariantCulture))
                             Case "ERROR" : t(i) = R("0")
+                            Case "DATEFIRST" : t(i) = R("7")
                             Case "VERSION" : t(i) = R("'Microsoft SQL Server 2012 (SqlServerStandIn over ' || version() || ')'")
                             Case Else : Throw New SqlError(137, "Unsupported global variable " & x.Text)
                         End Select
@@ -489,7 +490,7 @@ Friend Module TSql
                         Dim x = t(j)
                         atEnd = x.IsOp(")") OrElse x.IsOp(",") OrElse x.IsOp(";") OrElse (x.Kind = TK.Raw AndAlso x.Text = "LIMIT") OrElse
                             x.IsWord("OFFSET") OrElse x.IsWord("FETCH") OrElse x.IsWord("FOR") OrElse x.IsWord("UNION") OrElse
-                            x.IsWord("EXCEPT") OrElse x.IsWord("INTERSECT") OrElse x.IsWord("LIMIT")
+                            x.IsWord("EXCEPT") OrElse x.IsWord("INTERSECT") OrElse x.IsWord("LIMIT") OrElse x.IsWord("ROWS") OrElse x.IsWord("RANGE")
                     End If
                     If atEnd Then
                         If j > itemStart AndAlso Not t.GetRange(itemStart, j - itemStart).Exists(Function(y) y.IsWord("NULLS")) Then
