@@ -75,7 +75,7 @@ End Class
 Friend Module TSql
     Private ReadOnly StatementStarts As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
         "SELECT", "INSERT", "UPDATE", "DELETE", "EXEC", "EXECUTE", "SET", "DECLARE", "BEGIN", "COMMIT", "ROLLBACK",
-        "SAVE", "CREATE", "DROP", "ALTER", "TRUNCATE", "IF", "PRINT", "MERGE", "WITH", "USE"}
+        "SAVE", "CREATE", "DROP", "ALTER", "TRUNCATE", "IF", "PRINT", "MERGE", "USE"}
     Private ReadOnly NoSplitAfter As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
         "UNION", "ALL", "EXCEPT", "INTERSECT", "(", ","}
 
@@ -200,36 +200,45 @@ Friend Module TSql
         Return res
     End Function
 
-    ''' <summary>Splits on ';' and on blank lines before a statement keyword (T-SQL needs no separator);
-    ''' returns the significant tokens of each statement.</summary>
+    ''' <summary>Splits on ';' and before a keyword that starts a new statement at parenthesis depth 0
+    ''' (T-SQL needs no separator); returns the significant tokens of each statement.</summary>
     Public Function SplitStatements(toks As List(Of Tok)) As List(Of List(Of Tok))
         Dim res = New List(Of List(Of Tok))
         Dim cur = New List(Of Tok)
         Dim depth = 0
-        Dim blank = False
+        Dim mainVerb = False    ' a WITH statement has reached its SELECT/INSERT/UPDATE/DELETE
         For Each t In toks
-            If t.Kind = TK.Space Then
-                If t.Text.Split(ChrW(10)).Length > 2 Then blank = True
-                Continue For
+            If t.Kind = TK.Space OrElse t.Kind = TK.Comment Then Continue For
+            If depth = 0 AndAlso cur.Count > 0 AndAlso StartsStatement(t, cur, mainVerb) Then
+                res.Add(cur) : cur = New List(Of Tok) : mainVerb = False
             End If
-            If t.Kind = TK.Comment Then Continue For
-            If depth = 0 AndAlso cur.Count > 0 AndAlso blank AndAlso t.Kind = TK.Word AndAlso StatementStarts.Contains(t.Text) _
-                AndAlso Not NoSplitAfter.Contains(cur(cur.Count - 1).Text) _
-                AndAlso Not (t.IsWord("SELECT") AndAlso cur(0).IsWord("INSERT") AndAlso Not cur.Exists(Function(x) x.IsWord("VALUES"))) Then
-                res.Add(cur) : cur = New List(Of Tok)
-            End If
-            blank = False
             If depth = 0 AndAlso t.IsOp(";") Then
-                If cur.Count > 0 Then res.Add(cur) : cur = New List(Of Tok)
+                If cur.Count > 0 Then res.Add(cur) : cur = New List(Of Tok) : mainVerb = False
                 Continue For
             End If
             If depth = 0 AndAlso cur.Count = 0 AndAlso t.IsWord("GO") Then Continue For
+            If depth = 0 AndAlso cur.Count > 0 AndAlso (t.IsWord("SELECT") OrElse t.IsWord("INSERT") OrElse t.IsWord("UPDATE") OrElse t.IsWord("DELETE")) Then mainVerb = True
             If t.IsOp("(") Then depth += 1
             If t.IsOp(")") AndAlso depth > 0 Then depth -= 1
             cur.Add(t)
         Next
         If cur.Count > 0 Then res.Add(cur)
         Return res
+    End Function
+
+    Private Function StartsStatement(t As Tok, cur As List(Of Tok), mainVerb As Boolean) As Boolean
+        If t.Kind <> TK.Word OrElse Not StatementStarts.Contains(t.Text) Then Return False
+        Dim prev = cur(cur.Count - 1)
+        Dim first = cur(0)
+        If NoSplitAfter.Contains(prev.Text) OrElse prev.IsWord("THEN") OrElse prev.IsWord("AS") Then Return False
+        If first.IsWord("WITH") AndAlso Not mainVerb Then Return False
+        If first.IsWord("CREATE") OrElse first.IsWord("ALTER") Then Return False
+        Select Case t.Text.ToUpperInvariant()
+            Case "SELECT" : Return Not (first.IsWord("INSERT") AndAlso Not cur.Exists(Function(x) x.IsWord("VALUES")))
+            Case "UPDATE", "DELETE" : Return Not (prev.IsWord("FOR") OrElse prev.IsWord("ON"))
+            Case "SET" : Return Not (first.IsWord("UPDATE") OrElse prev.IsWord("DELETE") OrElse prev.IsWord("UPDATE"))
+        End Select
+        Return True
     End Function
 
     ' ---------------- helpers ----------------
