@@ -4,6 +4,8 @@
 # Settings (environment, with defaults):
 #   NETSTORE_PG_PORT=54329  NETSTORE_TDS_PORT=14330  NETSTORE_PG_BIN=/usr/lib/postgresql/15/bin (or the newest found)
 #   NETSTORE_DB_DIR=<repo>/db  NETSTORE_STANDIN_EXE=<repo>/stubs/SqlServerStandIn/bin/Debug/net48/SqlServerStandIn.exe
+#   NETSTORE_STANDIN_ARGS (e.g. --verbose)  NETSTORE_STANDIN_LOG=<cluster folder>/standin.log (removed by stop_services)
+# Sets NETSTORE_CONNECTION, the SqlClient connection string of the stand-in.
 # Works as root (initdb and postgres run as user postgres through runuser) or as a normal user.
 # Processes are stopped by the pids saved here, never by name.
 
@@ -75,7 +77,7 @@ load_db() {
 
 start_standin() {
     [ -f "$NETSTORE_STANDIN_EXE" ] || { echo "services.sh: $NETSTORE_STANDIN_EXE not built (dotnet build)" >&2; return 1; }
-    local log="${NETSTORE_PG_DIR:-/tmp}/standin.log"
+    local log="${NETSTORE_STANDIN_LOG:-${NETSTORE_PG_DIR:-/tmp}/standin.log}"
     mono "$NETSTORE_STANDIN_EXE" --port "$NETSTORE_TDS_PORT" \
         --pg "Host=127.0.0.1;Port=$NETSTORE_PG_PORT;Database=netstore;Username=netstore;Password=netstore;Search Path=dbo,public;Enlist=false;Command Timeout=300" \
         ${NETSTORE_STANDIN_ARGS:-} >"$log" 2>&1 &
