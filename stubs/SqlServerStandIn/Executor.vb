@@ -64,9 +64,9 @@ Friend NotInheritable Class Executor
         conn = Nothing
     End Sub
 
-    ''' <summary>Connection reset (packet status 0x08): roll back, forget session values.</summary>
-    Public Sub Reset()
-        If Tx IsNot Nothing Then
+    ''' <summary>Connection reset (packet status 0x08): roll back, forget session values; 0x10 keeps the transaction.</summary>
+    Public Sub Reset(keepTransaction As Boolean)
+        If Tx IsNot Nothing AndAlso Not keepTransaction Then
             Try
                 Tx.Rollback()
             Catch

@@ -45,7 +45,7 @@ Friend NotInheritable Class Session
             Do
                 msg = ReadMessage()
                 If msg Is Nothing Then Exit Do
-                If (msg.Status And &H18) <> 0 Then exec.Reset()
+                If (msg.Status And &H18) <> 0 Then exec.Reset((msg.Status And &H10) <> 0)
                 Select Case msg.Type
                     Case PKT_BATCH : Batch(msg.Data)
                     Case PKT_RPC : Rpc(msg.Data)
