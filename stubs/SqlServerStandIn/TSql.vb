@@ -453,6 +453,7 @@ Friend Module TSql
     Private Sub Misc(t As List(Of Tok))
         If t.Count > 1 AndAlso t(0).IsWord("DELETE") AndAlso Not t(1).IsWord("FROM") Then t.Insert(1, R("FROM"))
         If t.Count > 1 AndAlso t(0).IsWord("INSERT") AndAlso Not t(1).IsWord("INTO") Then t.Insert(1, R("INTO"))
+        If t.Count > 1 AndAlso t(0).IsWord("TRUNCATE") Then t.Add(R("RESTART IDENTITY"))    ' SQL Server reseeds the identity
         Dim i = 0
         While i < t.Count
             Dim x = t(i)
