@@ -396,9 +396,9 @@ Public NotInheritable Class FileSystem
     ''' <param name="pstrText">The string to be written.</param>
     ''' <remarks></remarks>
     Public Shared Sub WriteTextToFile(ByVal pstrFilePath As String, ByVal pstrText As String)
-        ' OpenOrCreate writes from the start without truncating: writing "xyz" over a file holding
-        ' "abcdefghij" leaves "xyzdefghij".
-        WriteTextToFile(pstrFilePath, pstrText, FileMode.OpenOrCreate, FileAccess.Write)
+        ' Create truncates an existing file: writing "xyz" over a file holding
+        ' "abcdefghij" leaves "xyz".
+        WriteTextToFile(pstrFilePath, pstrText, FileMode.Create, FileAccess.Write)
     End Sub
 
     ''' <summary>
@@ -495,9 +495,9 @@ Public NotInheritable Class FileSystem
     ''' <param name="pstrText">The string to be written.</param>
     ''' <remarks>Note: File.OpenOrCreate will overwrite old file!</remarks>
     Public Shared Sub WriteTextLineToFile(ByVal pstrFilePath As String, ByVal pstrText As String)
-        ' OpenOrCreate neither appends nor truncates: the line is written at offset 0 over the old
-        ' content, and any longer old tail remains.
-        WriteTextLineToFile(pstrFilePath, pstrText, FileMode.OpenOrCreate)
+        ' Create truncates an existing file, so the line replaces the old
+        ' content, and no longer old tail remains.
+        WriteTextLineToFile(pstrFilePath, pstrText, FileMode.Create)
     End Sub
 
     Public Shared Sub WriteTextLineToFile(ByVal pstrFilePath As String, ByVal pstrText As String, ByVal pfWaitForExclusiveAccess As Boolean)
@@ -535,7 +535,7 @@ Public NotInheritable Class FileSystem
     ''' <remarks></remarks>
     Public Shared Sub WriteBinaryDataToFile(ByVal pstrFilePath As String, ByVal values() As Byte)
         'Note: FileMode.Create will overwrite the exist file
-        WriteBinaryDataToFile(pstrFilePath, values, FileMode.OpenOrCreate)
+        WriteBinaryDataToFile(pstrFilePath, values, FileMode.Create)
     End Sub
 
     ''' <summary>
