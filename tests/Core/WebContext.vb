@@ -5,15 +5,19 @@ Imports System.Web.SessionState
 ''' <summary>
 ''' The ASP.NET request the store's pages would run these calls in. Under a real host HttpRuntime knows the
 ''' application's virtual and physical path; outside one Mono reads them from these two AppDomain entries, so
-''' they are set before System.Web's configuration is first read (every web test starts here).
+''' they are set before System.Web's configuration is first read (every web test starts here), with the mark
+''' of a hosted application. From then on Mono reads every setting as a web application does, from web.config
+''' in that folder, which is the tests' app.config.
 ''' </summary>
 Friend NotInheritable Class Web
     Public Shared ReadOnly AppDir As String = IO.Path.Combine(IO.Path.GetTempPath(), "loja-app")
 
     Shared Sub New()
         IO.Directory.CreateDirectory(AppDir)
+        IO.File.Copy(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile, IO.Path.Combine(AppDir, "web.config"), True)
         AppDomain.CurrentDomain.SetData(".appVPath", "/")
         AppDomain.CurrentDomain.SetData(".appPath", AppDir & "/")
+        AppDomain.CurrentDomain.SetData(".:!MonoAspNetHostedApp!:.", "yes")
     End Sub
 
     ''' <summary>A GET of http://www.loja.com.br/page.aspx, or the request of worker; with a session, as current.</summary>
