@@ -851,7 +851,7 @@ Public NotInheritable Class Utilities
         If cnpj Is Nothing OrElse _
            cnpj = String.Empty Or _
            cnpj = "00000000000000" Or _
-           Not IsNumeric(cnpj) Or _
+           Not IsNumeric(cnpj) OrElse _
            Not (cnpj.Length = 14 Or cnpj.Length = 15 Or cnpj.Length = 16 Or cnpj.Length = 18) Then
             Return False
         End If
@@ -973,8 +973,8 @@ Public NotInheritable Class Utilities
                 possibleLengths = "15"
                 cardPrefix = "34;37"
             Case "DC"
-                possibleLengths = "15"
-                cardPrefix = "300;301;302;303;305;36;38"
+                possibleLengths = "14"
+                cardPrefix = "300;301;302;303;304;305;36;38"
             Case "DI"
                 possibleLengths = "14"
                 cardPrefix = "36"
