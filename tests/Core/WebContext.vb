@@ -36,6 +36,7 @@ Friend NotInheritable Class Web
     Public Shared Sub RunPage(ByVal page As UI.Page, ByVal onLoad As Action)
         AddHandler page.Load, Sub() onLoad()
         page.ProcessRequest(HttpContext.Current)
+        HttpContext.Current.Response.Flush()
     End Sub
 End Class
 
@@ -50,8 +51,11 @@ Friend Class Worker
     Public ReadOnly Sent As New List(Of String)
     Private ReadOnly content As New IO.MemoryStream()
 
+    Private ReadOnly page As String
+
     Public Sub New(ByVal page As String, ByVal query As String, Optional ByVal userAgent As String = Nothing, Optional ByVal form As String = Nothing)
         MyBase.New("/", Web.AppDir & "/", page, query, New IO.StringWriter())
+        Me.page = page
         If userAgent IsNot Nothing Then Headers(HeaderUserAgent) = userAgent
         If form IsNot Nothing Then
             Verb = "POST"
@@ -61,6 +65,16 @@ Friend Class Worker
         End If
     End Sub
 
+    ' Mono's SimpleWorkerRequest takes a page in a subfolder ("admin/x.aspx") as path info after the folder.
+    Public Overrides Function GetFilePath() As String
+        Return "/" & page
+    End Function
+    Public Overrides Function GetPathInfo() As String
+        Return ""
+    End Function
+    Public Overrides Function GetFilePathTranslated() As String
+        Return MapPath(GetFilePath())
+    End Function
     Public Overrides Function MapPath(ByVal virtualPath As String) As String
         Return IO.Path.Combine(Web.AppDir, virtualPath.TrimStart("/"c))
     End Function
