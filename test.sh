@@ -5,6 +5,10 @@ cd "$(dirname "$0")"
 export MONO_IOMAP=all
 dotnet build ValvadexNetstore.slnx -nologo -v q >build.log 2>&1 || { grep -E "error" build.log | sort -u | head -50; echo "0 passed, 1 failed"; exit 1; }
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
+# POP3 server for Common's Pop3Mail test; stopped by its pid whenever this script ends.
+source scripts/pop3.sh
+trap stop_pop3 EXIT
+start_pop3 || echo "POP3 server not started; the Pop3Mail test will fail" >&2
 mono "$runner" tests/bin/Debug/net48/Valvadex.Netstore.Tests.dll -noshadow -parallel none | tee test.log
 rc=${PIPESTATUS[0]}
 total=$(grep -oE "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+" test.log | tail -1)

@@ -51,4 +51,40 @@ Public Class EncryptionAndHashTests
         Assert.Equal(String.Empty, Hash.SHA512(String.Empty, False))
     End Sub
 
+    <Fact>
+    Public Sub EachDigestComesInBase64OrAsTheHexOfThatText()
+        Assert.Equal("ywB1P0WjXou1oD1pmsZQBycsMqsO3tFjGotgWkP/W+2AhgcroefMI1i67KE0yCWn", Hash.SHA384("abc", False))
+        Assert.Equal("3a81oZNherrMQXNJriBBMRLm+k6JqX6iCp7u5ktV05ohkpkqJ0/BqDa6PCOj/uu9RU1EI2Q86A4qmslPpUyknw==", Hash.SHA512("abc", False))
+        Assert.Equal("715a6b2b4e6b6347675771365069567865464443624a7a51324a303d", Hash.SHA1("abc", True))
+        Assert.Equal("756e6757763438427a2b704251554465586134694937414459614f57463371637442442f596649414661303d", Hash.SHA256("abc", True))
+    End Sub
+
+    <Fact>
+    Public Sub ShortFormsFollowConfigHexaAndEncoding()
+        Dim hexa = Config.Hexa, encoding = Config.Encoding
+        Try
+            Config.Hexa = True
+            Assert.Equal(Hash.SHA1("abc", True), Hash.SHA1("abc"))
+            Assert.Equal(Hash.SHA256("abc", True), Hash.SHA256("abc"))
+            Assert.Equal(Hash.SHA384("abc", True), Hash.SHA384("abc"))
+            Assert.Equal(Hash.SHA512("abc", True), Hash.SHA512("abc"))
+            Assert.Equal("6b4146516d447a53543744576c6a39394b4f462f63673d3d", Hash.MD5("abc"))
+            Config.Hexa = False
+            Assert.Equal("qZk+NkcGgWq6PiVxeFDCbJzQ2J0=", Hash.SHA1("abc"))
+            Config.Encoding = Text.Encoding.Unicode
+            Assert.Equal("nwT0GoSFFBYgUOPWjBp6u0QdwrU=", Hash.SHA1("abc"))
+        Finally
+            Config.Hexa = hexa
+            Config.Encoding = encoding
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CipherTextDependsOnlyOnPasswordAndText()
+        Assert.Equal(EncryptDecrypt.Encrypt("senha", "pedido 12"), EncryptDecrypt.Encrypt("senha", "pedido 12"))
+        Assert.NotEqual(EncryptDecrypt.Encrypt("senha", "pedido 12"), EncryptDecrypt.Encrypt("senha2", "pedido 12"))
+        Assert.Equal(String.Empty, EncryptDecrypt.Decrypt("senha", EncryptDecrypt.Encrypt("senha", String.Empty)))
+        Assert.Throws(Of FormatException)(Function() EncryptDecrypt.Decrypt("senha", "não é base64"))
+    End Sub
+
 End Class
