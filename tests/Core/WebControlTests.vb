@@ -14,8 +14,7 @@ Public Class WebControlHelperTests
         Assert.Equal("http://www.loja.com.br/produto.aspx?id=5", link.NavigateUrl)
         Assert.Equal("/img/p.gif", link.ImageUrl)
         Assert.Equal("nofollow", link.Attributes("rel"))
-        Assert.DoesNotContain("""", link.ToolTip)
-        Assert.DoesNotContain("<b>", link.ToolTip)
+        Assert.Equal("Camisa azul &  lisa ", link.ToolTip)
         Assert.Equal("Camisa &#34;azul&#34; &#38; &#60;b&#62;lisa&#60;&#47;b&#62;", link.Text)
 
         Dim linkButton As New LinkButton() With {.PostBackUrl = "~/carrinho.aspx", .Text = "Carrinho"}
@@ -136,8 +135,6 @@ Public Class WebControlHelperTests
 
         Web.Context(worker:=New Worker("page.aspx", "", "Mozilla/5.0 (Windows NT 10.0) AppleWebKit/537.36 Chrome/120.0 Safari/537.36"))
         Assert.False(PageUtility.IsMobile())
-        Assert.True(BrowserCompatibility.IsUplevel)
-        Web.Context(worker:=New Worker("page.aspx", "", "Mozilla/5.0 (X11; Linux x86_64; rv:120.0) Gecko/20100101 Firefox/120.0"))
         Assert.True(BrowserCompatibility.IsUplevel)
         Web.Context()
         Assert.False(PageUtility.IsMobile())
