@@ -22,6 +22,7 @@ listen = 127.0.0.1
 ssl = no
 disable_plaintext_auth = no
 auth_failure_delay = 0
+stats_writer_socket_path =
 auth_mechanisms = plain
 mail_location = maildir:~/Maildir
 passdb {
@@ -44,7 +45,8 @@ service pop3-login {
 CONF
     dovecot -c "$POP3_DIR/dovecot.conf" || return 1
     for _ in $(seq 1 50); do
-        (exec 3<>/dev/tcp/127.0.0.1/110) 2>/dev/null && return 0
+        # 127.0.0.1:110 listening (0A) in the kernel's table; a test connection would hold up dovecot's shutdown.
+        grep -q " 0100007F:006E 00000000:0000 0A " /proc/net/tcp && return 0
         sleep 0.1
     done
     echo "dovecot did not open 127.0.0.1:110; see $POP3_DIR/dovecot.log" >&2
@@ -57,7 +59,11 @@ stop_pop3() {
     if [ -f "$pidfile" ]; then
         pid=$(cat "$pidfile")
         kill "$pid" 2>/dev/null
-        for _ in $(seq 1 50); do kill -0 "$pid" 2>/dev/null || break; sleep 0.1; done
+        # Gone once it no longer runs; an exited master nobody has reaped yet shows as a zombie (state Z).
+        for _ in $(seq 1 50); do
+            kill -0 "$pid" 2>/dev/null && ! grep -q '^State:[[:space:]]*Z' "/proc/$pid/status" 2>/dev/null || break
+            sleep 0.1
+        done
     fi
     rm -rf "$POP3_DIR"
     POP3_DIR=""
