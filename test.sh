@@ -6,11 +6,14 @@ cd "$(dirname "$0")"
 export MONO_IOMAP=all
 dotnet build ValvadexNetstore.slnx -nologo -v q >build.log 2>&1 || { grep -E "error" build.log | sort -u | head -50; echo "0 passed, 1 failed"; exit 1; }
 source scripts/services.sh
-trap stop_services EXIT
+source scripts/pop3.sh
+trap 'stop_pop3; stop_services' EXIT
 start_postgres && load_db && start_standin || { echo "0 passed, 1 failed"; exit 1; }
 config=tests/bin/Debug/net48/Valvadex.Netstore.Tests.dll.config
 sed -i "s/127\.0\.0\.1,[0-9]*;/127.0.0.1,$NETSTORE_TDS_PORT;/" "$config"
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
+# POP3 server for Common's Pop3Mail test; stopped by its pid whenever this script ends.
+start_pop3 || echo "POP3 server not started; the Pop3Mail test will fail" >&2
 mono "$runner" tests/bin/Debug/net48/Valvadex.Netstore.Tests.dll -noshadow -parallel none | tee test.log
 rc=${PIPESTATUS[0]}
 total=$(grep -oE "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+" test.log | tail -1)
