@@ -101,7 +101,7 @@ Public NotInheritable Class UserTracking
             ' "CardNumber2" is shown.
             Dim dadosIgnorados As String = "cardholder cardholdercpf cardnumber cardcvv cardemissor cardvalidmonth cardvalidyear __VIEWSTATE"
             For iLoop = 0 To Collection2.Count - 1
-                If dadosIgnorados.IndexOf(Collection2.Keys(iLoop).ToString, StringComparison.OrdinalIgnoreCase) < 0 Then
+                If Collection2.Keys(iLoop) Is Nothing OrElse dadosIgnorados.IndexOf(Collection2.Keys(iLoop), StringComparison.OrdinalIgnoreCase) < 0 Then
                     ' Names and values are HTML-encoded so request data is shown as text
                     ' rather than markup. Collection2(iLoop) returns all values of a key
                     ' joined by commas.

@@ -60,7 +60,7 @@ End Class
 Public Class UserTrackingTests
 
     Private Shared Function PostedContext(ByVal form As String) As HttpContext
-        Return Web.Context(worker:=New Worker("page.aspx", "busca=sapato", "Mozilla/5.0 Chrome/120", form))
+        Return Web.Context(worker:=New Worker("page.aspx", "busca=sapato&print", "Mozilla/5.0 Chrome/120", form))
     End Function
 
     <Fact>
@@ -81,7 +81,7 @@ Public Class UserTrackingTests
             Assert.Equal(pair.Value, String.Concat(Enumerable.Range(0, 6).Where(Function(i) report.Contains("Informações " & titles(i)))))
         Next
         Dim complete = UserTracking.GenerateReport(ReportType.Complete)
-        For Each shown In {"Chrome", "Ana", "carrinho", "77", "cliente", "REQUEST_METHOD", "sapato"}
+        For Each shown In {"Chrome", "Ana", "carrinho", "77", "cliente", "REQUEST_METHOD", "sapato", "print"}
             Assert.Contains(shown, complete)
         Next
         Assert.DoesNotContain("vazio", complete)
