@@ -489,7 +489,7 @@ Public Class CustomerManager
         End If
 
         ' 36 is the hyphenated Guid form: 32 hex digits plus 4 hyphens.
-        If _accessControler.Length <> 36 Then
+        If _accessControler Is Nothing OrElse _accessControler.Length <> 36 Then
             Throw New ArgumentException("Código de controle inválido ou nulo.")
         End If
 
