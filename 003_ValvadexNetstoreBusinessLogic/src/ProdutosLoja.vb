@@ -250,17 +250,6 @@ Public Class ProdutosLoja
       prods = bm.GetData(cacheKey)
     End If
 
-    'Mapar imagens para identificar somente o nome do formato desejado
-    Select Case _pictureSize
-      Case 80
-        _pictureSize = 2
-      Case 145
-        _pictureSize = 3
-      Case 200
-        _pictureSize = 4
-      Case Else
-        _pictureSize = 3
-    End Select
 
 
     If prods Is Nothing Then
@@ -386,17 +375,6 @@ Public Class ProdutosLoja
       prods = bm.GetData(cacheKey)
     End If
 
-    'Mapar imagens para identificar somente o nome do formato desejado
-    Select Case _pictureSize
-      Case 80
-        _pictureSize = 2
-      Case 145
-        _pictureSize = 3
-      Case 200
-        _pictureSize = 4
-      Case Else
-        _pictureSize = 3
-    End Select
 
 
     If prods Is Nothing Then
