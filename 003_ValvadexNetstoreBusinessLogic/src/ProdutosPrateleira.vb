@@ -153,8 +153,8 @@ Public Class ProdutosPrateleira
         Dim retList As List(Of nsvw_ProdutosPrateleira) = Nothing
         ' The page key includes filter, paging and ordering. The total key omits paging and
         ' ordering so that all pages share one count.
-        Dim filterKey As String = ConvertToRemovedAccentAndLowerCase("Busca" & userProfileId.ToString() & categoryId.ToString() & filter & imageSize.ToString() & itemsToTake.ToString() & skipPage.ToString & orderBy).Replace(" ", "")
-        Dim cacheTotalKey As String = ConvertToRemovedAccentAndLowerCase("BuscaTotal" & userProfileId.ToString() & categoryId.ToString() & filter & imageSize.ToString()).Replace(" ", "")
+        Dim filterKey As String = ConvertToRemovedAccentAndLowerCase("Busca" & userProfileId.ToString() & categoryId.ToString() & filter & imageSize.ToString() & itemsToTake.ToString() & skipPage.ToString & orderBy & oper.ToString()).Replace(" ", "")
+        Dim cacheTotalKey As String = ConvertToRemovedAccentAndLowerCase("BuscaTotal" & userProfileId.ToString() & categoryId.ToString() & filter & imageSize.ToString() & oper.ToString()).Replace(" ", "")
 
         Dim obj As Object = cache.GetData(filterKey)
         If Not obj Is Nothing AndAlso obj.GetType Is GetType(List(Of nsvw_ProdutosPrateleira)) Then
