@@ -2,10 +2,12 @@
 # profile from db/sphinx/products.conf over the PostgreSQL cluster of services.sh, and runs searchd with its SphinxQL
 # (MySQL protocol) listener on 127.0.0.1:$NETSTORE_SPHINX_PORT (9312).
 # Source it after services.sh and start_postgres: start_searchd; stop_searchd (by its pid).
-# `bash scripts/sphinx.sh reindex` (used by the search test after it writes its products) rebuilds the indexes and
-# restarts searchd; it reads NETSTORE_SPHINX_DIR and NETSTORE_PG_PORT from the environment.
+# `bash $NETSTORE_SPHINX_SCRIPT reindex` (used by the search test after it writes its products) rebuilds the indexes
+# and restarts searchd; it reads NETSTORE_SPHINX_DIR and NETSTORE_PG_PORT from the environment.
 
 _sphinx_root="$(cd "$(dirname "${BASH_SOURCE[0]}")/.." && pwd)"
+NETSTORE_SPHINX_SCRIPT="$_sphinx_root/scripts/sphinx.sh"
+export NETSTORE_SPHINX_SCRIPT
 : "${NETSTORE_SPHINX_PORT:=9312}"
 : "${NETSTORE_PG_PORT:=54329}"
 : "${NETSTORE_LOJA_ID:=12}"
@@ -23,7 +25,7 @@ searchd
 }
 CONF
     for profile in $(PGPASSWORD=netstore psql -At -h 127.0.0.1 -p "$NETSTORE_PG_PORT" -U netstore -d netstore -c \
-        "SELECT clienteperfilid FROM dbo.tb_clientes_perfis UNION SELECT clienteperfilid FROM dbo.tb_produtos_precos ORDER BY 1"); do
+        "SELECT 0 UNION SELECT clienteperfilid FROM dbo.tb_clientes_perfis UNION SELECT clienteperfilid FROM dbo.tb_produtos_precos ORDER BY 1"); do
         sed -e "s/@PROFILE@/$profile/g" -e "s/@PG_PORT@/$NETSTORE_PG_PORT/g" -e "s/@LOJA@/$NETSTORE_LOJA_ID/g" \
             -e "s#@DATA@#$NETSTORE_SPHINX_DIR#g" "$_sphinx_root/db/sphinx/products.conf" >> "$conf"
     done
