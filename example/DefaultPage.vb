@@ -11,6 +11,7 @@ Public Class DefaultPage
     Inherits Page
 
     Private Const Profile As Integer = 0
+    Private Const Department As Integer = 1
 
     Protected Overrides Sub Render(ByVal writer As HtmlTextWriter)
         Dim order As New OrderSessionCookie()
@@ -26,15 +27,21 @@ Public Class DefaultPage
         If Not String.IsNullOrEmpty(ShoppingCart.ErrorMessage) Then writer.Write("<p>" & HttpUtility.HtmlEncode(ShoppingCart.ErrorMessage) & "</p>")
 
         writer.Write("<h2>Carrinho</h2><ul>")
-        For Each item In ShoppingCart.GetItems(order.PedidoId)
-            writer.Write(String.Format("<li>{0} x {1}: {2:C}</li>", item.itemQuantidade, HttpUtility.HtmlEncode(item.itemDescricao), item.itemPrecoFinalDesconto))
-        Next
+        Dim items = ShoppingCart.GetItems(order.PedidoId)
+        If items IsNot Nothing Then
+            For Each item In items
+                writer.Write(String.Format("<li>{0} x {1}: {2:C}</li>", item.itemQuantidade, HttpUtility.HtmlEncode(item.itemDescricao), item.itemPrecoFinalDesconto))
+            Next
+        End If
         writer.Write(String.Format("</ul><p>Total: {0:C}</p>", ShoppingCart.GetBasketTotal(order.PedidoId)))
 
         writer.Write("<h2>Produtos</h2><ul>")
-        For Each product In ProdutosPrateleira.GetListFromCache(Profile, 0, 1, 0, 12, 1, "produtoNome")
-            writer.Write(String.Format("<li><a href=""?add={0}"">{1}</a> {2:C}</li>", product.produtoID, HttpUtility.HtmlEncode(product.produtoNome), product.precoComDesconto))
-        Next
+        Dim shelf = ProdutosPrateleira.GetListFromCache(Profile, Department, 145, 0, 12, 1, "produtoNome")
+        If shelf IsNot Nothing Then
+            For Each product In shelf
+                writer.Write(String.Format("<li><a href=""?add={0}"">{1}</a> {2:C}</li>", product.produtoID, HttpUtility.HtmlEncode(product.produtoNome), product.precoComDesconto))
+            Next
+        End If
         writer.Write("</ul></body></html>")
     End Sub
 
