@@ -494,10 +494,10 @@ Public Class OrderManager
 
 	Public Shared Function LoadRegrasParcelamento(ByVal _regraPagtoID As Integer, ByVal _totalCompra As Decimal) As System.Data.Linq.ISingleResult(Of nsp_GetRegrasParcelamentoResult)
 
-		Using dc As NetstoreObjectsDataContext = New NetstoreObjectsDataContext()
+		' The caller reads the rows after this returns: the context stays undisposed so its reader is still open then.
+		Dim dc As NetstoreObjectsDataContext = New NetstoreObjectsDataContext()
 			Dim regrasParcelas As System.Data.Linq.ISingleResult(Of nsp_GetRegrasParcelamentoResult) = dc.nsp_GetRegrasParcelamento(_regraPagtoID, _totalCompra)
 			Return regrasParcelas
-		End Using
 
 	End Function
 
