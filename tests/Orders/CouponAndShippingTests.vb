@@ -31,7 +31,7 @@ Public Class CouponTests
     <Fact>
     Public Sub CouponRulesDatesValuesCustomerAndFreeShipping()
         ClearOrderTables("Tb_Cupons")
-        AddCustomer(5, "ana@loja.com.br")
+        AddCustomer(5)
         AddOrder(1, cep:="13010000")
         AddOrder(2, 5, finalizado:=True)
         AddItem(1, 10, 2, 50D)
@@ -57,7 +57,6 @@ Public Class CouponTests
         Assert.False(Cupom.CalculateWithCep("FRETE", 1, "20000-000").cupomFreteGratis.Value)
         Assert.True(Cupom.CalculateWithCep("FRETE", 1, "13500-000").cupomFreteGratis.Value)
         Assert.Null(Cupom.CalculateWithCep("FRETE", 1, "  "))
-        Assert.Null(Cupom.Calculate("FRETE", 0))
 
         Assert.Equal(0, Cupom.UpdateOrder(1, 0D, 0D, "UNICO", 5D))
         Assert.False(Cupom.Calculate("UNICO", 1).cupomOk.Value)

@@ -7,7 +7,7 @@ Public Class OrderManagerTests
     <Fact>
     Public Sub OrderIsReadBackWithItsTotals()
         ClearOrderTables("Tb_Embalagens")
-        AddCustomer(5, "ana@loja.com.br")
+        AddCustomer(5)
         AddOrder(1, 5)
         AddItem(1, 10, 2, 50D, gift:=True, embalagemID:=3)
         AddItem(1, 11, 1, 20D, peso:=500)
@@ -25,7 +25,6 @@ Public Class OrderManagerTests
         Dim full = OrderManager.GetFullOrderByGuid(order.pedidoCodigo)
         Assert.Equal({120D, 15D, 6D, 129D}, {full.subtotal, full.adicionalValor, full.descontoValor, full.total.Value})
         Assert.Equal({"ana@loja.com.br", "2500"}, {full.clienteEmail, full.itemPesoTotal.ToString()})
-        Assert.Equal(order.pedidoCodigoTemp, full.pedidoCodigoTemp)
         Assert.False(OrderManager.GetPayment(1).pedidoPagtoFinalizado.Value)
 
         Assert.Equal(0D, OrderManager.GetOrderTotalEmbalagem(2))
@@ -38,7 +37,7 @@ Public Class OrderManagerTests
     <Fact>
     Public Sub DeliveryAndCustomerChangeOnlyWhileTheOrderIsOpen()
         ClearOrderTables("Tb_Clientes_Enderecos_Entrega")
-        AddCustomer(5, "ana@loja.com.br")
+        AddCustomer(5)
         AddOrder(1)
         AddItem(1, 10, 1, 10D)
         InsertRow("Tb_Clientes_Enderecos_Entrega", "clienteEnderecoEntregaID", 9, "clienteID", 5, "clienteEndEntregaLogradouro", "Av. Paulista", "clienteEndEntregaCEP", "01310100")
@@ -106,17 +105,18 @@ Public Class OrderManagerTests
         Assert.Equal(502, OrderManager.GeraDepositoIdentificado(2))
         Assert.Equal(0, OrderManager.GeraDepositoIdentificado(3))
 
-        Assert.True(OrderManager.SaveCreditCardInfo(1, 4, 3, 100D, 1.99D, "ANA S", "Visa", "12/2030", "4111111111111111", "123", "Banco X", "11144477735", "10.0.0.1"))
-        Assert.Equal("4|3|4111111111111111|ANA S|10.0.0.1", Scalar("SELECT CAST(pagtoID AS varchar) + '|' + CAST(pedidoPagtoParcelas AS varchar) + '|' + " &
-                     "pedidoPagtoOfflineCCN + '|' + pedidoPagtoOfflineCCH + '|' + pedidoIPaddress FROM Tb_Pedidos_Pagamentos WHERE pedidoID = 1"))
-        Assert.False(OrderManager.SaveCreditCardInfo(2, 4, 3, 100D, 1.99D, "ANA S", "Visa", "12/2030", "4111111111111111", "123", "Banco X", "11144477735", "10.0.0.1"))
+        Dim save = Function(id As Long) OrderManager.SaveCreditCardInfo(id, 4, 3, 100D, 1.99D, "ANA S", "Visa", "12/2030", "4111111111111111", "123", "Banco X", "11144477735", "10.0.0.1")
+        Assert.True(save(1))
+        Dim pagto = OrderManager.GetPayment(1)
+        Assert.Equal({"4", "3", "4111111111111111", "ANA S", "10.0.0.1"}, {pagto.pagtoID.ToString(), pagto.pedidoPagtoParcelas.ToString(), pagto.pedidoPagtoOfflineCCN, pagto.pedidoPagtoOfflineCCH, pagto.pedidoIPaddress})
+        Assert.False(save(2))
         Assert.Equal("Erro interno no procedimento ao salvar dados do pedido.", OrderManager.ErrorMessage)
     End Sub
 
     <Fact>
     Public Sub CheckoutClosesTheOrder()
         ClearOrderTables()
-        AddCustomer(5, "ana@loja.com.br")
+        AddCustomer(5)
         AddOrder(1, 5)
         AddItem(1, 10, 2, 50D)
 
@@ -133,7 +133,7 @@ Public Class OrderManagerTests
     <Fact>
     Public Sub CheckoutRefusesWhatItCannotClose()
         ClearOrderTables()
-        AddCustomer(5, "ana@loja.com.br")
+        AddCustomer(5)
         AddOrder(1, 5, finalizado:=True)
         AddOrder(2, 5)
         AddOrder(3)

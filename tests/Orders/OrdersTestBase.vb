@@ -1,10 +1,7 @@
 Imports System.Web
 Imports System.Web.SessionState
 
-''' <summary>
-''' What the order tests set up: rows (customer, product with its price, order with its payment, order line...) and the
-''' ASP.NET request the order session cookie runs in.
-''' </summary>
+''' <summary>Rows the order tests set up, and the ASP.NET request the order session cookie runs in.</summary>
 Public MustInherit Class OrdersTestBase
 
     ''' <summary>Empties the order, cart, product and customer tables (and more) and flushes the BL's cache.</summary>
@@ -39,7 +36,7 @@ Public MustInherit Class OrdersTestBase
         Execute("INSERT INTO " & table & " (" & String.Join(", ", names) & ") VALUES (" & String.Join(", ", values) & ")", args.ToArray())
     End Sub
 
-    Protected Shared Sub AddCustomer(ByVal id As Integer, ByVal email As String)
+    Protected Shared Sub AddCustomer(ByVal id As Integer, Optional ByVal email As String = "ana@loja.com.br")
         InsertRow("Tb_Clientes", "clienteID", id, "clienteEmail", email, "clienteNome", "Ana Souza", "clienteEndRua", "Rua das Flores",
                   "clienteEndCidade", "Campinas", "clienteEndUF", "SP", "clienteEndPais", "BRA", "clienteEndCEP", "13010000", "clientePerfilID", 1)
     End Sub
@@ -68,10 +65,9 @@ Public MustInherit Class OrdersTestBase
     End Sub
 
     ''' <summary>
-    ''' A GET of http://www.loja.com.br/default.aspx with a session and cookies ("name=value"), as the current request. Outside a
-    ''' host, Mono's System.Web reads the application's path (and from there web.config, a copy of the tests' app.config) from
-    ''' these AppDomain entries, set as the Core tests set them, before System.Web is first used (an HttpCookie made earlier
-    ''' would be too soon).
+    ''' A GET of the store's home page with a session and cookies ("name=value"), as the current request. Outside a host Mono's
+    ''' System.Web finds web.config (the tests' app.config) through these AppDomain entries (as the Core tests set them), read
+    ''' at its first use: no HttpCookie may be made before.
     ''' </summary>
     Protected Shared Function NewRequest(ByVal ParamArray cookies() As String) As HttpContext
         Dim appDir = IO.Path.Combine(IO.Path.GetTempPath(), "loja-app")

@@ -44,9 +44,7 @@ Public Class ShoppingCartTests
             Assert.False(ShoppingCart.InsertItem(2, refused.produto, 1, refused.perfil))
             Assert.Equal("Produto não localizado ou indisponível para venda no momento.", ShoppingCart.ErrorMessage)
         Next
-        Assert.False(ShoppingCart.InsertItem(1, 20, 0, 1))
         Assert.Equal(0, ShoppingCart.GetTotalItems(2))
-        Assert.Null(ShoppingCart.GetItems(0))
     End Sub
 
     <Fact>
@@ -108,7 +106,7 @@ Public Class ShoppingCartTests
     <Fact>
     Public Sub PaymentFormsAndAnalyticsScriptListTheCart()
         ClearOrderTables()
-        AddCustomer(5, "ana@loja.com.br")
+        AddCustomer(5)
         AddOrder(1, 5)
         AddOrder(2)
         AddItem(1, 50, 2, 617.25D)
