@@ -1,5 +1,4 @@
 Imports System.Web
-Imports System.Web.SessionState
 
 ''' <summary>Rows the order tests set up, and the ASP.NET request the order session cookie runs in.</summary>
 Public MustInherit Class OrdersTestBase
@@ -11,29 +10,6 @@ Public MustInherit Class OrdersTestBase
                            "Tb_Pedidos_Detalhes", "Tb_Pedidos_Dados_Acesso", "Tb_Produtos", "Tb_Produtos_Precos", "Tb_Clientes"}.Concat(more)
             Execute("DELETE FROM " & table)
         Next
-    End Sub
-
-    ''' <summary>
-    ''' Inserts a row with the given columns (name, value, name, value...); every other NOT NULL column without a default
-    ''' (identity, computed and rowversion columns left out) gets its type's blank: 0, false, '', now or a new GUID.
-    ''' </summary>
-    Protected Shared Sub InsertRow(ByVal table As String, ByVal ParamArray pairs() As Object)
-        Dim names As New List(Of String), values As New List(Of String), args As New List(Of Object)
-        For i = 0 To pairs.Length - 1 Step 2
-            names.Add(CStr(pairs(i)).ToLowerInvariant())
-            values.Add("@p" & args.Count)
-            args.Add(pairs(i + 1))
-        Next
-        Dim blanks As New Dictionary(Of String, String) From {{"integer", "0"}, {"bigint", "0"}, {"numeric", "0"}, {"boolean", "0"}, {"uuid", "NEWID()"},
-            {"timestamp without time zone", "GETDATE()"}, {"character varying", "''"}, {"character", "''"}, {"text", "''"}}
-        Dim columns = CStr(Scalar("SELECT string_agg(CONCAT(column_name, ':', data_type), ',') FROM INFORMATION_SCHEMA.COLUMNS WHERE table_schema = 'dbo' " &
-                                  "AND table_name = @p0 AND is_nullable = 'NO' AND column_default IS NULL AND is_identity = 'NO' AND is_generated = 'NEVER' " &
-                                  "AND data_type <> 'bytea'", table.ToLowerInvariant()))
-        For Each column In columns.Split(","c).Select(Function(c) c.Split(":"c)).Where(Function(c) Not names.Contains(c(0)))
-            names.Add(column(0))
-            values.Add(blanks(column(1)))
-        Next
-        Execute("INSERT INTO " & table & " (" & String.Join(", ", names) & ") VALUES (" & String.Join(", ", values) & ")", args.ToArray())
     End Sub
 
     Protected Shared Sub AddCustomer(ByVal id As Integer, Optional ByVal email As String = "ana@loja.com.br")
@@ -64,27 +40,12 @@ Public MustInherit Class OrdersTestBase
                   "itemGrupoDesconto", 2, "itemGift", gift, "embalagemID", embalagemID, "freteRegiaoID", freteRegiaoID)
     End Sub
 
-    ''' <summary>
-    ''' A GET of the store's home page with a session and cookies ("name=value"), as the current request. Outside a host Mono's
-    ''' System.Web finds web.config (the tests' app.config) through these AppDomain entries (as the Core tests set them), read
-    ''' at its first use: no HttpCookie may be made before.
-    ''' </summary>
+    ''' <summary>A GET of the store's page with a session and cookies ("name=value"), as the current request.</summary>
     Protected Shared Function NewRequest(ByVal ParamArray cookies() As String) As HttpContext
-        Dim appDir = IO.Path.Combine(IO.Path.GetTempPath(), "loja-app")
-        If AppDomain.CurrentDomain.GetData(".appPath") Is Nothing Then
-            IO.Directory.CreateDirectory(appDir)
-            IO.File.Copy(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile, IO.Path.Combine(appDir, "web.config"), True)
-            AppDomain.CurrentDomain.SetData(".appVPath", "/")
-            AppDomain.CurrentDomain.SetData(".appPath", appDir & "/")
-            AppDomain.CurrentDomain.SetData(".:!MonoAspNetHostedApp!:.", "yes")
-        End If
-        Dim context As New HttpContext(New HttpRequest("", "http://www.loja.com.br/default.aspx", "origem=teste"), New HttpResponse(New IO.StringWriter()))
-        SessionStateUtility.AddHttpSessionStateToContext(context, New HttpSessionStateContainer("sessao", New SessionStateItemCollection(),
-            New HttpStaticObjectsCollection(), 20, True, HttpCookieMode.UseCookies, SessionStateMode.InProc, False))
+        Dim context = Web.Context("origem=teste")
         For Each cookie In cookies.Select(Function(c) c.Split("="c))
             context.Request.Cookies.Add(New HttpCookie(cookie(0), cookie(1)))
         Next
-        HttpContext.Current = context
         Return context
     End Function
 

@@ -12,14 +12,14 @@ Public Class StoreContentTests
     End Property
 
     Private Shared Sub AddBanner(ByVal name As String, ByVal enabled As Boolean)
-        AddRow("Tb_Banners_Files", "bannerContainerID", 1, "bannerFileName", name, "bannerEnabled", enabled)
+        InsertRow("Tb_Banners_Files", "bannerContainerID", 1, "bannerFileName", name, "bannerEnabled", enabled)
     End Sub
 
     <Fact>
     Public Sub BannersAndTheirContainersAreListed()
         Execute("DELETE FROM Tb_Banners_Containers")
         Execute("DELETE FROM Tb_Banners_Files")
-        AddRow("Tb_Banners_Containers", "bannerContainerID", 1, "bannerContainerNome", "Topo", "bannerContainerAtivo", True)
+        InsertRow("Tb_Banners_Containers", "bannerContainerID", 1, "bannerContainerNome", "Topo", "bannerContainerAtivo", True)
         AddBanner("a.jpg", True)
         AddBanner("b.jpg", False)
 
@@ -48,8 +48,8 @@ Public Class StoreContentTests
             Dim source As String = entity.GetCustomAttributes(GetType(TableAttribute), False).Cast(Of TableAttribute)().Single().Name
             If entity.Name.StartsWith("Tb_") Then
                 Execute("DELETE FROM " & source)
-                AddRow(source.Substring(4))
-                AddRow(source.Substring(4))
+                InsertRow(source.Substring(4))
+                InsertRow(source.Substring(4))
             End If
             Assert.Equal(CInt(Scalar("SELECT COUNT(*) FROM " & source)), CType(p.GetValue(Nothing), ICollection).Count)
         Next
@@ -59,10 +59,10 @@ Public Class StoreContentTests
     Public Sub CachedListKeepsServingUntilReloaded()
         Cache.Flush()
         Execute("DELETE FROM Tb_Departamentos")
-        AddRow("Tb_Departamentos", "departNome", "Livros")
+        InsertRow("Tb_Departamentos", "departNome", "Livros")
         Assert.Equal(1, CacheDataLinqHelper.CategoriesList.Count)
 
-        AddRow("Tb_Departamentos", "departNome", "Música")
+        InsertRow("Tb_Departamentos", "departNome", "Música")
         Assert.Equal(1, CacheDataLinqHelper.CategoriesList.Count)
         Assert.Equal(2, DataLinqHelper.DepartamentosList.Count)
         Cache.Remove(GetType(Tb_Departamento).FullName)
@@ -70,7 +70,7 @@ Public Class StoreContentTests
     End Sub
 
     Private Shared Sub AddCategory(ByVal id As Integer, ByVal parent As Integer?, ByVal name As String, ByVal active As Boolean, ByVal order As Integer)
-        AddRow("Tb_Departamentos", "departID", id, "departParentID", parent, "departNome", name, "departAtivo", active, "departOrdenacao", order, "prateleiraID", 1)
+        InsertRow("Tb_Departamentos", "departID", id, "departParentID", parent, "departNome", name, "departAtivo", active, "departOrdenacao", order, "prateleiraID", 1)
     End Sub
 
     <Fact>
@@ -79,15 +79,15 @@ Public Class StoreContentTests
         For Each table In {"Tb_Departamentos", "Tb_Produtos_Departamentos", "Tb_Produtos", "Tb_Prateleiras"}
             Execute("DELETE FROM " & table)
         Next
-        AddRow("Tb_Prateleiras", "prateleiraID", 1, "prateleiraNome", "Padrão")
+        InsertRow("Tb_Prateleiras", "prateleiraID", 1, "prateleiraNome", "Padrão")
         AddCategory(1, Nothing, "Livros", True, 2)
         AddCategory(2, Nothing, "Música", True, 1)
         AddCategory(3, 1, "Romance", True, 1)
         AddCategory(4, 1, "Poesia", False, 2)
         AddCategory(5, Nothing, "Antigos", False, 3)
         For Each product In {10, 11, 12}
-            AddRow("Tb_Produtos", "produtoID", product, "produtoStatus", product <> 12)
-            AddRow("Tb_Produtos_Departamentos", "produtoID", product, "departID", 3)
+            InsertRow("Tb_Produtos", "produtoID", product, "produtoStatus", product <> 12)
+            InsertRow("Tb_Produtos_Departamentos", "produtoID", product, "departID", 3)
         Next
 
         Dim firstLevel = CategoriasMenu.GetFullFirstLevelListFromCache(True)
@@ -127,9 +127,9 @@ Public Class StoreContentTests
         Cache.Flush()
         Execute("DELETE FROM Tb_Cms_Paginas")
         Execute("DELETE FROM Tb_Countries")
-        AddRow("Tb_Cms_Paginas", "cmsID", 1, "cmsNome", "Quem somos", "cmsConteudo", "<p>A loja</p>", "cmsPublicar", True)
-        AddRow("Tb_Countries", "countryCode", "BRA", "countryNamePt", "Brasil", "countryNameEn", "Brazil")
-        AddRow("Tb_Countries", "countryCode", "DEU", "countryNamePt", "Alemanha", "countryNameEn", "Germany")
+        InsertRow("Tb_Cms_Paginas", "cmsID", 1, "cmsNome", "Quem somos", "cmsConteudo", "<p>A loja</p>", "cmsPublicar", True)
+        InsertRow("Tb_Countries", "countryCode", "BRA", "countryNamePt", "Brasil", "countryNameEn", "Brazil")
+        InsertRow("Tb_Countries", "countryCode", "DEU", "countryNamePt", "Alemanha", "countryNameEn", "Germany")
 
         Assert.Equal("Quem somos", CmsManager.GetContent(1).cmsNome)
         Assert.Equal("<p>A loja</p>", CmsManager.GetPageContent(1))
@@ -142,7 +142,7 @@ Public Class StoreContentTests
         Execute("DELETE FROM Tb_Cms_Paginas")
         Execute("DELETE FROM Tb_Cms_Grupos")
         Execute("DELETE FROM Tb_Countries")
-        AddRow("Tb_Cms_Paginas", "cmsID", 1, "cmsGrupoID", 1, "cmsConteudo", "antigo", "cmsPublicar", True, "cmsIndice", 2)
+        InsertRow("Tb_Cms_Paginas", "cmsID", 1, "cmsGrupoID", 1, "cmsConteudo", "antigo", "cmsPublicar", True, "cmsIndice", 2)
         Assert.Equal("antigo", CmsManager.GetContent(1).cmsConteudo)
         Execute("UPDATE Tb_Cms_Paginas SET cmsConteudo = @p0", "novo")
         Assert.Equal("antigo", CmsManager.GetContent(1).cmsConteudo)
@@ -151,19 +151,19 @@ Public Class StoreContentTests
         Assert.Null(CmsManager.GetPageContent(9))
 
         ' groups: 1 shown, 2 shown and restricted, 3 hidden; pages: unpublished (2), restricted (3), in each group (4, 5)
-        AddRow("Tb_Cms_Grupos", "cmsGrupoID", 1, "cmsGrupoIndice", 2, "cmsGrupoExibir", True)
-        AddRow("Tb_Cms_Grupos", "cmsGrupoID", 2, "cmsGrupoIndice", 1, "cmsGrupoExibir", True, "cmsGrupoAcessoRestrito", True)
-        AddRow("Tb_Cms_Grupos", "cmsGrupoID", 3, "cmsGrupoIndice", 3)
-        AddRow("Tb_Cms_Paginas", "cmsID", 2, "cmsGrupoID", 1)
-        AddRow("Tb_Cms_Paginas", "cmsID", 3, "cmsGrupoID", 1, "cmsPublicar", True, "cmsAcessoRestrito", True, "cmsIndice", 1)
-        AddRow("Tb_Cms_Paginas", "cmsID", 4, "cmsGrupoID", 2, "cmsPublicar", True)
-        AddRow("Tb_Cms_Paginas", "cmsID", 5, "cmsGrupoID", 3, "cmsPublicar", True)
+        InsertRow("Tb_Cms_Grupos", "cmsGrupoID", 1, "cmsGrupoIndice", 2, "cmsGrupoExibir", True)
+        InsertRow("Tb_Cms_Grupos", "cmsGrupoID", 2, "cmsGrupoIndice", 1, "cmsGrupoExibir", True, "cmsGrupoAcessoRestrito", True)
+        InsertRow("Tb_Cms_Grupos", "cmsGrupoID", 3, "cmsGrupoIndice", 3)
+        InsertRow("Tb_Cms_Paginas", "cmsID", 2, "cmsGrupoID", 1)
+        InsertRow("Tb_Cms_Paginas", "cmsID", 3, "cmsGrupoID", 1, "cmsPublicar", True, "cmsAcessoRestrito", True, "cmsIndice", 1)
+        InsertRow("Tb_Cms_Paginas", "cmsID", 4, "cmsGrupoID", 2, "cmsPublicar", True)
+        InsertRow("Tb_Cms_Paginas", "cmsID", 5, "cmsGrupoID", 3, "cmsPublicar", True)
         Assert.Equal({1}, CacheDataLinqHelper.CmsPublicMenuList.Select(Function(p) p.cmsID))
         Assert.Equal({4, 3}, CacheDataLinqHelper.CmsPrivateMenuList.Select(Function(p) p.cmsID))
 
-        AddRow("Tb_Countries", "countryCode", "BRA", "countryNamePt", "Brasil", "countryNameEn", "Brazil")
+        InsertRow("Tb_Countries", "countryCode", "BRA", "countryNamePt", "Brasil", "countryNameEn", "Brazil")
         Assert.Equal(1, CountriesManager.GetListFromCache(False).Count)
-        AddRow("Tb_Countries", "countryCode", "CHL", "countryNamePt", "Chile", "countryNameEn", "Chile")
+        InsertRow("Tb_Countries", "countryCode", "CHL", "countryNamePt", "Chile", "countryNameEn", "Chile")
         Assert.Equal(1, CountriesManager.GetListFromCache(False).Count)
         Assert.Equal(2, CountriesManager.GetListFromCache(True).Count)
     End Sub
@@ -171,9 +171,9 @@ Public Class StoreContentTests
     Private Shared Sub AddPoll(ByVal question As Integer, ByVal active As Boolean, ByVal ParamArray answers() As String)
         Execute("DELETE FROM Tb_Enquete_Respostas WHERE enquetePerguntaID = @p0", question)
         Execute("DELETE FROM Tb_Enquete_Perguntas WHERE enquetePerguntaID = @p0", question)
-        AddRow("Tb_Enquete_Perguntas", "enquetePerguntaID", question, "enquetePerguntaTexto", "Pergunta " & question, "enquetePerguntaAtiva", active)
+        InsertRow("Tb_Enquete_Perguntas", "enquetePerguntaID", question, "enquetePerguntaTexto", "Pergunta " & question, "enquetePerguntaAtiva", active)
         For i As Integer = 0 To answers.Length - 1
-            AddRow("Tb_Enquete_Respostas", "enqueteRespostaID", question * 10 + i, "enquetePerguntaID", question, "enqueteRespostaTexto", answers(i), "enqueteRespostaIndice", answers.Length - i)
+            InsertRow("Tb_Enquete_Respostas", "enqueteRespostaID", question * 10 + i, "enquetePerguntaID", question, "enqueteRespostaTexto", answers(i), "enqueteRespostaIndice", answers.Length - i)
         Next
     End Sub
 
@@ -220,13 +220,13 @@ Public Class StoreContentTests
         Execute("DELETE FROM Tb_Departamentos")
         Execute("DELETE FROM Tb_Prateleiras")
         Assert.Equal(0L, StoreConfig.GetLastOrderID())
-        AddRow("Tb_Pedidos", "pedidoID", 9L)
-        AddRow("Tb_Pedidos", "pedidoID", 5L)
+        InsertRow("Tb_Pedidos", "pedidoID", 9L)
+        InsertRow("Tb_Pedidos", "pedidoID", 5L)
         Assert.Equal(9L, StoreConfig.GetLastOrderID())
 
-        AddRow("Tb_Prateleiras", "prateleiraID", 3, "prateleiraQtdProdutos", 12, "prateleiraQtdColunas", 4, "prateleiraOrderBy", "preco", "prateleiraUserControl", "Vitrine.ascx")
-        AddRow("Tb_Departamentos", "departID", 7, "prateleiraID", 3)
-        AddRow("Tb_Departamentos", "departID", 8, "prateleiraID", 99)
+        InsertRow("Tb_Prateleiras", "prateleiraID", 3, "prateleiraQtdProdutos", 12, "prateleiraQtdColunas", 4, "prateleiraOrderBy", "preco", "prateleiraUserControl", "Vitrine.ascx")
+        InsertRow("Tb_Departamentos", "departID", 7, "prateleiraID", 3)
+        InsertRow("Tb_Departamentos", "departID", 8, "prateleiraID", 99)
         Dim shelf = StoreConfig.GetConfigPrateleirasList().Single()
         Assert.Equal({7, 3, 12, 4}, {shelf.departID, shelf.prateleiraID, shelf.prateleiraQtdProdutos, shelf.prateleiraQtdColunas})
         Assert.Equal({"preco", "Vitrine.ascx"}, {shelf.prateleiraOrderBy, shelf.prateleiraUserControl})
@@ -238,7 +238,7 @@ Public Class StoreContentTests
         Dim items = {"3:RankCount", "3:ShowValues", "3:Scale", "3:Visible", "3:CssClass", "3:Outro", "4:RankCount",
                      "6:ShowBackToTop", "6:PagerSettings.Position", "6:ItemSettings.ImagePosition", "6:RowPerPage", "6:ItemSettings.MaxLength"}
         For i As Integer = 0 To items.Length - 1
-            AddRow("Tb_Config_Visual_Items", "cfgVisualItemID", i + 1, "cfgVisualID", CInt(items(i).Split(":"c)(0)), "cfgVisualItemName", items(i).Split(":"c)(1), "cfgVisualItemValue", "-")
+            InsertRow("Tb_Config_Visual_Items", "cfgVisualItemID", i + 1, "cfgVisualID", CInt(items(i).Split(":"c)(0)), "cfgVisualItemName", items(i).Split(":"c)(1), "cfgVisualItemValue", "-")
         Next
         Assert.Equal(12, VisualConfig.GetVisualItemsConfigList().Count)
 
@@ -256,7 +256,7 @@ Public Class StoreContentTests
     End Sub
 
     Private Shared Sub AddPaymentMethod(ByVal id As Integer, ByVal name As String, ByVal ativo As Boolean, ByVal pagtoAtivo As Integer)
-        AddRow("Tb_Formas_Pagto", "pagtoID", id, "pagtoNome", name, "ativo", ativo, "pagtoAtivo", pagtoAtivo)
+        InsertRow("Tb_Formas_Pagto", "pagtoID", id, "pagtoNome", name, "ativo", ativo, "pagtoAtivo", pagtoAtivo)
     End Sub
 
     <Fact>
@@ -266,7 +266,7 @@ Public Class StoreContentTests
         AddPaymentMethod(1, "Cartão", True, 0)
         AddPaymentMethod(2, "Boleto", True, 1)
         AddPaymentMethod(3, "Cheque", False, 1)
-        AddRow("Tb_Formas_Pagto_Config", "pagtoID", 2, "formaPagtoFieldName", "Banco", "formaPagtoFieldValue", "237")
+        InsertRow("Tb_Formas_Pagto_Config", "pagtoID", 2, "formaPagtoFieldName", "Banco", "formaPagtoFieldValue", "237")
 
         Assert.Equal({"Boleto", "Cartão"}, FormasPagtoManager.GetNameIdList().Cast(Of Object)().Select(Function(m) CStr(m.pagtoNome)))
         Assert.True(FormasPagtoManager.UpdatePagtoById(1, 1, "cartao.png", 10, 5000, "e-mail", "geral", "recibo"))
@@ -284,12 +284,12 @@ Public Class StoreContentTests
         AddPaymentMethod(1, "Cartão", True, 0)
         AddPaymentMethod(2, "Boleto", True, 1)
         AddPaymentMethod(3, "Cheque", False, 1)
-        AddRow("Tb_Formas_Pagto_Config", "pagtoID", 3, "formaPagtoFieldName", "Banco", "formaPagtoFieldValue", "237")
+        InsertRow("Tb_Formas_Pagto_Config", "pagtoID", 3, "formaPagtoFieldName", "Banco", "formaPagtoFieldValue", "237")
         Assert.Equal("Boleto", FormasPagtoManager.GetListFromCache(False).Single().pagtoNome)
         Assert.Equal(1, FormasPagtoManager.GetConfigListFromCache(False).Count)
 
         Assert.True(FormasPagtoManager.UpdatePagtoById(1, 1, "", 0, 0, "", "", ""))
-        AddRow("Tb_Formas_Pagto_Config", "pagtoID", 2, "formaPagtoFieldName", "Agencia", "formaPagtoFieldValue", "1")
+        InsertRow("Tb_Formas_Pagto_Config", "pagtoID", 2, "formaPagtoFieldName", "Agencia", "formaPagtoFieldValue", "1")
         Assert.Equal(1, FormasPagtoManager.GetListFromCache(False).Count)
         Assert.Equal(1, FormasPagtoManager.GetConfigListFromCache(False).Count)
         Assert.Equal(2, FormasPagtoManager.GetListFromCache(True).Count)
@@ -310,9 +310,9 @@ Public Class StoreContentTests
         AddPaymentMethod(1, "Cartão", True, 1)
         AddPaymentMethod(2, "Boleto", True, 0)
         AddPaymentMethod(3, "Cheque", False, 1)
-        AddRow("Tb_Regras_Pagamento", "regraPagtoID", 1, "regraPagtoNome", "Padrão", "regraPagtoFaixaFim", 1000D)
+        InsertRow("Tb_Regras_Pagamento", "regraPagtoID", 1, "regraPagtoNome", "Padrão", "regraPagtoFaixaFim", 1000D)
         For Each method In {1, 2, 3}
-            AddRow("Tb_Regras_Parcelamento", "regraParcID", method * 10, "regraPagtoID", 1, "pagtoID", method, "regraParcSemJuros", method + 2, "regraParcTaxaJuros", 1.99D)
+            InsertRow("Tb_Regras_Parcelamento", "regraParcID", method * 10, "regraPagtoID", 1, "pagtoID", method, "regraParcSemJuros", method + 2, "regraParcTaxaJuros", 1.99D)
         Next
 
         Dim rules = FormasPagtoManager.GetPaymentRulesList().OrderBy(Function(r) r.pagtoID).ToList()
@@ -328,12 +328,12 @@ Public Class StoreContentTests
         Cache.Flush()
         Execute("DELETE FROM Tb_Popup_Config")
         Execute("DELETE FROM Tb_Avisos")
-        AddRow("Tb_Popup_Config", "popupNavigateUrl", "/promo.aspx", "popupVisible", True)
-        AddRow("Tb_Avisos", "avisoTexto", "Frete grátis")
+        InsertRow("Tb_Popup_Config", "popupNavigateUrl", "/promo.aspx", "popupVisible", True)
+        InsertRow("Tb_Avisos", "avisoTexto", "Frete grátis")
 
         Assert.Equal("/promo.aspx", PopupManager.GetList().Single().popupNavigateUrl)
         Assert.Equal("Frete grátis", QuadroAvisosManager.GetListFromCache(False).Single().avisoTexto)
-        AddRow("Tb_Avisos", "avisoTexto", "Feriado")
+        InsertRow("Tb_Avisos", "avisoTexto", "Feriado")
         Assert.Equal(1, QuadroAvisosManager.GetListFromCache(False).Count)
         Assert.Equal(2, QuadroAvisosManager.GetListFromCache(True).Count)
     End Sub
