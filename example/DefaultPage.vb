@@ -1,5 +1,3 @@
-Imports System.Web
-Imports System.Web.UI
 Imports Valvadex.Netstore.BusinessLogic
 Imports Valvadex.Netstore.Core
 

@@ -5,8 +5,6 @@
 Option Strict On
 Option Infer On
 
-Imports System.Data
-Imports System.Globalization
 Imports Npgsql
 Imports NpgsqlTypes
 

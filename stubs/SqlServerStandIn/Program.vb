@@ -4,12 +4,6 @@
 Option Strict On
 Option Infer On
 
-Imports System.Configuration
-Imports System.Globalization
-Imports System.Net
-Imports System.Net.Sockets
-Imports System.Threading
-
 Module Program
     Function Main(args As String()) As Integer
         Dim port = 14330

@@ -4,8 +4,6 @@
 Option Strict On
 Option Infer On
 
-Imports System.Text
-
 Friend NotInheritable Class Response
     Public ReadOnly B As New TdsBuffer()
     Private lastDone As Integer = -1

@@ -4,10 +4,6 @@
 Option Strict On
 Option Infer On
 
-Imports System.Globalization
-Imports System.IO
-Imports System.Net.Sockets
-Imports System.Text
 Imports Npgsql
 
 Friend NotInheritable Class Session

@@ -5,9 +5,6 @@
 Option Strict On
 Option Infer On
 
-Imports System.Globalization
-Imports System.Text
-
 Friend Enum TK
     Space
     Comment

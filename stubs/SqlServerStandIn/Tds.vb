@@ -4,11 +4,6 @@
 Option Strict On
 Option Infer On
 
-Imports System.Globalization
-Imports System.IO
-Imports System.Numerics
-Imports System.Text
-
 Friend Module TdsCodes
     ' Fixed-length types (no length byte)
     Public Const INT1 As Integer = &H30, BIT As Integer = &H32, INT2 As Integer = &H34, INT4 As Integer = &H38

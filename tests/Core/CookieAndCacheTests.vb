@@ -1,5 +1,3 @@
-Imports System.Data
-Imports System.Web
 Imports Microsoft.Practices.EnterpriseLibrary.Caching
 Imports Valvadex.Netstore.Core
 

@@ -1,8 +1,3 @@
-Imports System.IO
-Imports System.Net
-Imports System.Net.Configuration
-Imports System.Net.Sockets
-Imports System.Threading.Tasks
 Imports Valvadex.Netstore.Core
 
 ''' <summary>A minimal SMTP server on 127.0.0.1 at the port of tests/app.config; it accepts everything and keeps the dialogue.</summary>

@@ -1,4 +1,3 @@
-Imports System.IO
 Imports Files = Valvadex.Netstore.Core.FileSystem
 
 Public Class FileSystemTests

@@ -1,5 +1,3 @@
-Imports System.Net
-Imports System.Threading.Tasks
 Imports Client = Valvadex.Netstore.Core.HttpRequest
 
 ''' <summary>Core's HTTP client against a listener on 127.0.0.1 that records each request and answers by path.</summary>

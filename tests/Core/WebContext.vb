@@ -1,6 +1,3 @@
-Imports System.Web
-Imports System.Web.Hosting
-Imports System.Web.SessionState
 
 ''' <summary>
 ''' The ASP.NET request the store's pages would run these calls in. Under a real host HttpRuntime knows the

@@ -1,6 +1,3 @@
-Imports System.Drawing
-Imports System.Web.UI
-Imports System.Web.UI.WebControls
 Imports Telerik.Web.UI
 Imports Valvadex.Netstore.Core
 

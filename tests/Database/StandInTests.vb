@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 Imports Valvadex.Netstore.BusinessLogic
 Imports Valvadex.Netstore.Core
 Imports Valvadex.Netstore.Dal

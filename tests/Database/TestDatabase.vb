@@ -1,5 +1,3 @@
-Imports System.Configuration
-Imports System.Data.SqlClient
 
 ''' <summary>
 ''' Test data set up and read back through the project's connection (the SQL Server stand-in);

@@ -1,4 +1,3 @@
-Imports System.Web
 Imports Valvadex.Netstore.BusinessLogic
 Imports Valvadex.Netstore.Core
 

@@ -1,4 +1,3 @@
-Imports System.Web
 
 ''' <summary>Rows the order tests set up, and the ASP.NET request the order session cookie runs in.</summary>
 Public MustInherit Class OrdersTestBase

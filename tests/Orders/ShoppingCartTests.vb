@@ -1,5 +1,3 @@
-Imports System.Globalization
-Imports System.Threading
 Imports Valvadex.Netstore.BusinessLogic
 
 Public Class ShoppingCartTests

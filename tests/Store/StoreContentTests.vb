@@ -1,4 +1,3 @@
-Imports System.Data.Linq.Mapping
 Imports Microsoft.Practices.EnterpriseLibrary.Caching
 Imports Valvadex.Netstore.BusinessLogic
 Imports Valvadex.Netstore.Dal

@@ -1,6 +1,5 @@
 ' Replacement for Microsoft's AntiXss library (Microsoft.Security.Application.AntiXss), which no
 ' registry here serves and Mono's System.Web lacks: white-list encoding of text for HTML and URLs.
-Imports System.Text
 
 Namespace Microsoft.Security.Application
 

@@ -1,6 +1,5 @@
 ' Replacement for ELMAH's ErrorSignal (Elmah.dll), which no registry here serves: records the error
 ' of the current request through System.Diagnostics.Trace, with the request's URL when there is one.
-Imports System.Web
 
 Namespace Elmah
 

@@ -1,6 +1,5 @@
 ' Replacement for SphinxClassLibrary: the search itself. The query goes to searchd as SphinxQL over
 ' the MySQL protocol (searchd's mysql41 listener on Host:Port), through the MySqlConnector package.
-Imports System.Text
 Imports MySqlConnector
 
 Namespace SphinxClassLibrary

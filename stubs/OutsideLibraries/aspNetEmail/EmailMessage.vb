@@ -1,10 +1,6 @@
 ' Replacement for aspNetEmail's EmailMessage, which no registry here serves. Only the members this
 ' project calls; the sending is handed on to System.Net.Mail (an SMTP server, or a pickup folder).
 ' The SMTP port is System.Net.Mail's own: 25, or <system.net><mailSettings> in the configuration.
-Imports System.Configuration
-Imports System.Net
-Imports System.Net.Mail
-Imports System.Text
 
 Namespace aspNetEmail
 
