@@ -287,7 +287,8 @@ CREATE TABLE dbo.tb_clientes (
     clienteaprovado        boolean NOT NULL,
     voa_version            integer NOT NULL,
     vercol                 bytea NOT NULL,
-    CONSTRAINT tb_clientes_pkey PRIMARY KEY (clienteid)
+    CONSTRAINT tb_clientes_pkey PRIMARY KEY (clienteid),
+    CONSTRAINT tb_clientes_clienteaccesscontroler_key UNIQUE (clienteaccesscontroler)
 );
 CREATE TRIGGER tb_clientes_rowversion BEFORE INSERT OR UPDATE ON dbo.tb_clientes FOR EACH ROW EXECUTE FUNCTION dbo.set_rowversion('vercol');
 
@@ -426,7 +427,8 @@ CREATE TABLE dbo.tb_clientes_enderecos_entrega (
     clienteendentregatelefone   varchar(25) NOT NULL,
     voa_version                 integer NOT NULL,
     vercol                      bytea NOT NULL,
-    CONSTRAINT tb_clientes_enderecos_entrega_pkey PRIMARY KEY (clienteenderecoentregaid)
+    CONSTRAINT tb_clientes_enderecos_entrega_pkey PRIMARY KEY (clienteenderecoentregaid),
+    CONSTRAINT tb_clientes_enderecos_entrega_ident_key UNIQUE (clienteid, clienteendentregaident)
 );
 CREATE TRIGGER tb_clientes_enderecos_entrega_rowversion BEFORE INSERT OR UPDATE ON dbo.tb_clientes_enderecos_entrega FOR EACH ROW EXECUTE FUNCTION dbo.set_rowversion('vercol');
 

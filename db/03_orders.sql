@@ -315,11 +315,11 @@ END $$;
 
 -- Installment rules of a payment rule in force for a total within its range, on active payment methods.
 CREATE OR REPLACE FUNCTION dbo.nsp_getregrasparcelamento(regrapagtoid integer, totalcompra numeric)
-RETURNS TABLE(regrapagtoid integer, pagtoid integer, regrapagtofaixaini numeric, regrapagtofaixafim numeric,
+RETURNS TABLE(regrapagtoid integer, pagtoid integer, pagtonome varchar, regrapagtofaixaini numeric, regrapagtofaixafim numeric,
               regraparcminima numeric, regraparcsemjuros integer, regraparccomjuros integer, regraparctaxajuros numeric,
               regraparcdesconto numeric, regrapagtoprioridade integer, precototal numeric)
 LANGUAGE sql STABLE AS $$
-    SELECT r.regrapagtoid, rp.pagtoid, r.regrapagtofaixaini, r.regrapagtofaixafim, rp.regraparcminima, rp.regraparcsemjuros,
+    SELECT r.regrapagtoid, rp.pagtoid, fp.pagtonome, r.regrapagtofaixaini, r.regrapagtofaixafim, rp.regraparcminima, rp.regraparcsemjuros,
            rp.regraparccomjuros, rp.regraparctaxajuros, rp.regraparcdesconto, r.regrapagtoprioridade,
            nsp_getregrasparcelamento.totalcompra::numeric(19,4)
     FROM dbo.tb_regras_pagamento r
@@ -333,11 +333,11 @@ $$;
 
 -- Cash-payment discounts of a payment rule in force for a total within its range, on active payment methods.
 CREATE OR REPLACE FUNCTION dbo.nsp_getregrasdescontovista(regrapagtoid integer, totalcompra numeric)
-RETURNS TABLE(regrapagtoid integer, pagtoid integer, regraparcminima numeric, regraparcdesconto numeric,
+RETURNS TABLE(regrapagtoid integer, pagtoid integer, pagtonome varchar, regraparcminima numeric, regraparcdesconto numeric,
               regrapagtoprioridade integer, regrapagtodataini timestamp, regrapagtodatafim timestamp,
               pagtominimo integer, pagtomaximo integer)
 LANGUAGE sql STABLE AS $$
-    SELECT r.regrapagtoid, rp.pagtoid, rp.regraparcminima, rp.regraparcdesconto, r.regrapagtoprioridade,
+    SELECT r.regrapagtoid, rp.pagtoid, fp.pagtonome, rp.regraparcminima, rp.regraparcdesconto, r.regrapagtoprioridade,
            r.regrapagtodataini, r.regrapagtodatafim, fp.pagtominimo, fp.pagtomaximo
     FROM dbo.tb_regras_pagamento r
     JOIN dbo.tb_regras_parcelamento rp ON rp.regrapagtoid = r.regrapagtoid AND rp.regraparcdesconto > 0

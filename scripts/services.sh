@@ -47,7 +47,7 @@ start_postgres() {
     echo postgres > "$pwfile"
     if [ "$(id -u)" = 0 ]; then chown -R postgres: "$NETSTORE_PG_DIR"; fi
     _as_pg "$NETSTORE_PG_BIN/initdb" -D "$NETSTORE_PG_DIR/data" -U postgres --pwfile="$pwfile" -A scram-sha-256 \
-        -E UTF8 --locale=C.UTF-8 >"$NETSTORE_PG_DIR/initdb.log" 2>&1 \
+        -E UTF8 --locale=C.UTF-8 --locale-provider=icu --icu-locale=pt-BR >"$NETSTORE_PG_DIR/initdb.log" 2>&1 \
         || { cat "$NETSTORE_PG_DIR/initdb.log" >&2; return 1; }
     _as_pg "$NETSTORE_PG_BIN/pg_ctl" -D "$NETSTORE_PG_DIR/data" -l "$NETSTORE_PG_DIR/postgres.log" -w -t 60 \
         -o "-c listen_addresses=127.0.0.1 -p $NETSTORE_PG_PORT -k $NETSTORE_PG_DIR -c fsync=off -c full_page_writes=off" start >/dev/null \

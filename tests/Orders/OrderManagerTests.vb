@@ -73,7 +73,7 @@ Public Class OrderManagerTests
     Public Sub PaymentRulesInForceForTheTotal()
         ClearOrderTables("Tb_Regras_Pagamento", "Tb_Regras_Parcelamento", "Tb_Formas_Pagto")
         For Each pagto In {New With {.id = 1, .ativo = True}, New With {.id = 2, .ativo = True}, New With {.id = 3, .ativo = False}}
-            InsertRow("Tb_Formas_Pagto", "pagtoID", pagto.id, "pagtoMaximo", 12, "pagtoOrdenacao", pagto.id, "ativo", pagto.ativo)
+            InsertRow("Tb_Formas_Pagto", "pagtoID", pagto.id, "pagtoNome", "Pagto " & pagto.id, "pagtoMaximo", 12, "pagtoOrdenacao", pagto.id, "ativo", pagto.ativo)
         Next
         For Each regra In {New With {.id = 1, .fim = 30}, New With {.id = 2, .fim = -1}}
             InsertRow("Tb_Regras_Pagamento", "regraPagtoID", regra.id, "regraPagtoFaixaFim", 1000D, "regraPagtoDataIni", Date.Now.AddDays(-30), "regraPagtoDataFim", Date.Now.AddDays(regra.fim))
@@ -83,10 +83,12 @@ Public Class OrderManagerTests
 
         Dim parcelas = OrderManager.LoadRegrasParcelamento(1, 300D).ToList()
         Assert.Equal({1, 2}, parcelas.Select(Function(r) r.pagtoID.Value))
+        Assert.Equal({"Pagto 1", "Pagto 2"}, parcelas.Select(Function(r) r.pagtoNome))
         Assert.Equal({3, 6}, {parcelas(0).regraParcSemJuros.Value, parcelas(0).regraParcComJuros.Value})
         Assert.Equal(300D, parcelas(0).precoTotal.Value)
         Dim vista = OrderManager.LoadRegrasDescontoVista(1, 300D).Single()
         Assert.Equal({2D, 5D, 12D}, {vista.pagtoID, vista.regraParcDesconto, vista.pagtoMaximo})
+        Assert.Equal("Pagto 2", vista.pagtoNome)
 
         Assert.Empty(OrderManager.LoadRegrasParcelamento(1, 1500D))
         Assert.Empty(OrderManager.LoadRegrasParcelamento(2, 300D))

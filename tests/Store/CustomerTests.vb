@@ -75,6 +75,12 @@ Public Class CustomerTests
         Assert.Equal({"Casa", "Trabalho"}, book.Select(Function(a) a.clienteEndEntregaIdent).OrderBy(Function(s) s))
 
         Dim changed = book.Single(Function(a) a.clienteEnderecoEntregaID = trabalho)
+        Assert.Equal(-1, CustomerManager.InsertAddressBookItem(NewAddress(5, "Casa")))
+        Assert.Equal("O endereço de entrega informado já consta no seu catálogo de endereços.", CustomerManager.ErrorMessage)
+        changed.clienteEndEntregaIdent = "Casa"
+        Assert.False(CustomerManager.UpdateAddressBookItem(changed))
+        Assert.Equal("O endereço de entrega informado já consta no seu catálogo de endereços.", CustomerManager.ErrorMessage)
+        changed.clienteEndEntregaIdent = "Trabalho"
         changed.clienteEndEntregaLogradouro = "Avenida C"
         Assert.True(CustomerManager.UpdateAddressBookItem(changed))
         Assert.True(CustomerManager.DeleteAddressBookItem(5, casa))
@@ -118,6 +124,9 @@ Public Class CustomerTests
         Assert.Equal(New Date(1990, 4, 2), byCode.ClienteNascimento)
         Assert.Equal(4, byCode.ClienteParceiroId)
         Assert.Equal(id, CustomerManager.GetPersonalizationByUserId(customer.UserId).ClienteId)
+        Dim other As Integer = CustomerManager.InsertItem(NewCustomer("bia@loja.com.br", "52998224725", New Date(1991, 5, 3)))
+        Assert.False(CustomerManager.UpdateAccessControler(other, code.ToString()))
+        Assert.Equal("Identificador de acesso duplicado.", CustomerManager.ErrorMessage)
 
         Assert.Equal("Ana", CustomerManager.GetUserProfilerToService(code).ClienteApelido)
         Execute("UPDATE Tb_Clientes SET clienteApelido = @p0", "Aninha")

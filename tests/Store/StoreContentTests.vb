@@ -129,10 +129,12 @@ Public Class StoreContentTests
         InsertRow("Tb_Cms_Paginas", "cmsID", 1, "cmsNome", "Quem somos", "cmsConteudo", "<p>A loja</p>", "cmsPublicar", True)
         InsertRow("Tb_Countries", "countryCode", "BRA", "countryNamePt", "Brasil", "countryNameEn", "Brazil")
         InsertRow("Tb_Countries", "countryCode", "DEU", "countryNamePt", "Alemanha", "countryNameEn", "Germany")
+        InsertRow("Tb_Countries", "countryCode", "ZAF", "countryNamePt", "África do Sul", "countryNameEn", "South Africa")
 
         Assert.Equal("Quem somos", CmsManager.GetContent(1).cmsNome)
         Assert.Equal("<p>A loja</p>", CmsManager.GetPageContent(1))
-        Assert.Equal({"DEU", "BRA"}, CountriesManager.GetListFromCache(False).Select(Function(c) c.countryCode))
+        ' SQL Server's Latin collation, not character codes: África before Alemanha
+        Assert.Equal({"ZAF", "DEU", "BRA"}, CountriesManager.GetListFromCache(False).Select(Function(c) c.countryCode))
     End Sub
 
     <Fact>
