@@ -15,14 +15,15 @@ Public Class DefaultPage
         Dim order As New OrderSessionCookie()
         order.SessionCookie()
 
-        Dim added As Integer
+        Dim added As Integer, addMessage As String = String.Empty
         If Integer.TryParse(Request.QueryString("add"), added) Then
             ShoppingCart.InsertItem(order.PedidoId, added, 1, Profile)
+            addMessage = ShoppingCart.ErrorMessage
         End If
 
         writer.Write("<!DOCTYPE html><html><head><meta charset=""utf-8""><title>Loja exemplo</title></head><body>")
         writer.Write(String.Format("<h1>Loja exemplo</h1><p>Pedido {0} ({1})</p>", order.PedidoId, HttpUtility.HtmlEncode(order.PedidoGuid)))
-        If Not String.IsNullOrEmpty(ShoppingCart.ErrorMessage) Then writer.Write("<p>" & HttpUtility.HtmlEncode(ShoppingCart.ErrorMessage) & "</p>")
+        If Not String.IsNullOrEmpty(addMessage) Then writer.Write("<p>" & HttpUtility.HtmlEncode(addMessage) & "</p>")
 
         writer.Write("<h2>Carrinho</h2><ul>")
         Dim items = ShoppingCart.GetItems(order.PedidoId)

@@ -25,7 +25,7 @@ Public Class HttpRequest
 		If pfAcceptAllCertificates = True Then ServicePointManager.ServerCertificateValidationCallback = AddressOf Me.ValidateCertificate
 	End Sub
 	Private Function ValidateCertificate(ByVal sender As Object, ByVal certificate As X509Certificate, ByVal chain As X509Chain, ByVal sslPolicyErrors As SslPolicyErrors) As Boolean
-		Return sslPolicyErrors = System.Net.Security.SslPolicyErrors.None
+		Return True
 	End Function
 #End Region
 

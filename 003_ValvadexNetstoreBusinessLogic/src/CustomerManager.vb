@@ -553,7 +553,7 @@ Public Class CustomerManager
 
                     _userDetailsObject.ClienteApelido = _userDetails.clienteApelido
                     _userDetailsObject.ClienteId = _userDetails.clienteID
-                    _userDetailsObject.ClienteNascimento = _userDetails.clienteNascimento
+                    _userDetailsObject.ClienteNascimento = _userDetails.clienteNascimento.GetValueOrDefault()
                     _userDetailsObject.ClienteNome = _userDetails.clienteNome
                     _userDetailsObject.ClienteParceiroId = _userDetails.clienteParceiroID
                     _userDetailsObject.ClientePerfilId = _userDetails.clientePerfilID
@@ -598,7 +598,7 @@ Public Class CustomerManager
 
                     _userDetailsObject.ClienteApelido = _userDetails.clienteApelido
                     _userDetailsObject.ClienteId = _userDetails.clienteID
-                    _userDetailsObject.ClienteNascimento = _userDetails.clienteNascimento
+                    _userDetailsObject.ClienteNascimento = _userDetails.clienteNascimento.GetValueOrDefault()
                     _userDetailsObject.ClienteNome = _userDetails.clienteNome
                     _userDetailsObject.ClienteParceiroId = _userDetails.clienteParceiroID
                     _userDetailsObject.ClientePerfilId = _userDetails.clientePerfilID
@@ -672,7 +672,7 @@ Public Class CustomerManager
 
                     _userDetailsObject.ClienteApelido = _userDetails.clienteApelido
                     _userDetailsObject.ClienteId = _userDetails.clienteID
-                    _userDetailsObject.ClienteNascimento = _userDetails.clienteNascimento
+                    _userDetailsObject.ClienteNascimento = _userDetails.clienteNascimento.GetValueOrDefault()
                     _userDetailsObject.ClienteNome = _userDetails.clienteNome
                     _userDetailsObject.ClienteParceiroId = _userDetails.clienteParceiroID
                     _userDetailsObject.ClientePerfilId = _userDetails.clientePerfilID

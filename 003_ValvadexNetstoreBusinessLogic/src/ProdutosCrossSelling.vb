@@ -29,10 +29,10 @@ Public Class ProdutosCrossSelling
     Public Shared Function GetProductCrossSellingFromCache(ByVal m_produtoID As Integer, ByVal m_clienteProfileID As Integer, ByVal m_ItemsQuantity As Integer) As System.Collections.Generic.List(Of nsp_GetAlsoPurchasedProductsResult)
         Dim cacheManager As ICacheManager = CacheFactory.GetCacheManager("Cache Manager")
         Dim ProductCrossSellingList As List(Of nsp_GetAlsoPurchasedProductsResult) = Nothing
-        ' The three integers are joined with no separator. For example, product 12, profile 3
-        ' and quantity 4 give "ProdutoCrossSelling1234". InvariantCulture keeps the digits
+        ' The three integers are joined with hyphens. For example, product 12, profile 3
+        ' and quantity 4 give "ProdutoCrossSelling12-3-4". InvariantCulture keeps the digits
         ' free of culture formatting.
-        Dim strKey As String = String.Format(Globalization.CultureInfo.InvariantCulture, "ProdutoCrossSelling{0}{1}{2}", m_produtoID, m_clienteProfileID, m_ItemsQuantity)
+        Dim strKey As String = String.Format(Globalization.CultureInfo.InvariantCulture, "ProdutoCrossSelling{0}-{1}-{2}", m_produtoID, m_clienteProfileID, m_ItemsQuantity)
         Dim objectFromCache As Object = Nothing
 
         objectFromCache = cacheManager.GetData(strKey)

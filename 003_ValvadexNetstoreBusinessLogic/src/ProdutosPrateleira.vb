@@ -415,12 +415,12 @@ Public Class ProdutosPrateleira
     End Function
 
     ''' <summary>
-    ''' Text goes through the "Cyrillic" code page and back as ASCII, so characters it cannot
-    ''' map come out as '?' and different phrases can share a key. Letter case is kept as given.
+    ''' Text goes through CoreExtensions.RemoveAccents: accents are dropped, then the "Cyrillic" code
+    ''' page and back as ASCII, so characters it still cannot map come out as '?' and different
+    ''' phrases can share a key. Letter case is kept as given.
     ''' </summary>
     Private Shared Function ConvertToRemovedAccentAndLowerCase(ByVal txt As String) As String
-        Dim bytesTitle As Byte() = Encoding.GetEncoding("Cyrillic").GetBytes(txt)
-        Return Encoding.ASCII.GetString(bytesTitle)
+        Return Valvadex.Netstore.Common.Extensions.RemoveAccents(txt)
     End Function
 
 #End Region

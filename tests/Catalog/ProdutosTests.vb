@@ -85,6 +85,7 @@ Public Class ProdutosTests
         Next
 
         Dim also = ProdutosCrossSelling.GetProductCrossSellingFromCache(21, 1, 5)
+        Assert.Null(ProdutosCrossSelling.GetProductCrossSellingFromCache(2, 11, 5))
 
         Assert.Equal({23, 22}, also.Select(Function(p) p.produtoID))
         Assert.Equal("p23.jpg", also(0).produtoMediaFileName)

@@ -31,6 +31,9 @@ Public Class ShelfTests
         Assert.Equal({43, 40, 42, 41}, ProdutosPrateleira.GetSearchListFromCache(1, 5, "camiseta azul", 145, 0, 10, 10, "produtoNome ASC", ProdutosPrateleira.Operand.Or).Select(Function(p) p.produtoID))
 
         Assert.Equal({43, 41}, ProdutosPrateleira.GetSearchListByTagNameFromCache(1, "verão", 145, 0, 10, 10, "produtoNome ASC").Select(Function(p) p.produtoID))
+        Assert.Null(ProdutosPrateleira.GetSearchListByTagNameFromCache(1, "verõo", 145, 0, 10, 10, "produtoNome ASC"))
+        Assert.Equal({43}, ProdutosPrateleira.GetSearchListFromCache(1, 5, "verão", 145, 0, 10, 10, "produtoNome ASC", ProdutosPrateleira.Operand.And).Select(Function(p) p.produtoID))
+        Assert.Null(ProdutosPrateleira.GetSearchListFromCache(1, 5, "verõo", 145, 0, 10, 10, "produtoNome ASC", ProdutosPrateleira.Operand.And))
         Assert.Equal({41}, ProdutosPrateleira.GetSearchListByTagIDFromCache(1, 2, 145, 0, 10, 10, "produtoNome ASC").Select(Function(p) p.produtoID))
 
         ProdutosPrateleira.SaveSearch("camiseta azul", 2, 501)

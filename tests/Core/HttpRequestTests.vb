@@ -50,6 +50,26 @@ Public Class HttpRequestTests
         listener.Close()
     End Sub
 
+    ''' <summary>Answers one request over TLS with a self-signed certificate for 127.0.0.1 (Core/selfsigned.pfx); returns its address.</summary>
+    Private Shared Function ServeOnceOverTls() As String
+        Dim tls As New TcpListener(IPAddress.Loopback, 0)
+        tls.Start()
+        Task.Run(Sub()
+                     Dim pfx As New MemoryStream()
+                     GetType(HttpRequestTests).Assembly.GetManifestResourceStream("selfsigned.pfx").CopyTo(pfx)
+                     Using client = tls.AcceptTcpClient(), stream As New SslStream(client.GetStream())
+                         tls.Stop()
+                         stream.AuthenticateAsServer(New X509Certificate2(pfx.ToArray(), ""))
+                         Dim reader As New StreamReader(stream)
+                         Do While reader.ReadLine() <> ""
+                         Loop
+                         Dim reply = Text.Encoding.ASCII.GetBytes("HTTP/1.1 200 OK" & vbCrLf & "Content-Length: 6" & vbCrLf & "Connection: close" & vbCrLf & vbCrLf & "seguro")
+                         stream.Write(reply, 0, reply.Length)
+                     End Using
+                 End Sub)
+        Return "https://127.0.0.1:" & CType(tls.LocalEndpoint, IPEndPoint).Port & "/"
+    End Function
+
     <Fact>
     Public Sub GetHeadAndPostReachTheServerAndBringBackItsAnswer()
         Dim client As New Client()
@@ -66,6 +86,13 @@ Public Class HttpRequestTests
         Assert.Equal("olá pedido=12&valor=9,90", posted.ResponseData)
         Assert.Equal({"GET /pagina Netstore/2010  ", "HEAD /pagina Netstore/2010  ",
                       "POST /retorno Netstore/2010 application/x-www-form-urlencoded pedido=12&valor=9,90"}, seen)
+
+        ' True accepts any certificate, a self-signed one included (the callback is the application domain's).
+        Try
+            Assert.Equal("seguro", New Client(True).HttpRequestGet(ServeOnceOverTls()).ResponseData)
+        Finally
+            ServicePointManager.ServerCertificateValidationCallback = Nothing
+        End Try
     End Sub
 
     <Fact>

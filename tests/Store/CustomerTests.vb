@@ -157,12 +157,13 @@ Public Class CustomerTests
         Assert.False(CustomerManager.RemoveAccessControler(id + 1, Nothing))
         Assert.Equal("Cliente não encontrado.", CustomerManager.ErrorMessage)
 
-        ' A customer with no birth date cannot fill UserPersonalizationData.ClienteNascimento (Date).
+        ' A customer with no birth date (a company) has its personalization, with no date.
         Dim code As Guid = Guid.NewGuid()
         Assert.True(CustomerManager.RemoveAccessControler(id, code.ToString()))
-        Assert.Null(CustomerManager.GetPersonalizationByUserId(undated.UserId))
-        Assert.Equal("Erro interno ao carregar dados do cliente.", CustomerManager.ErrorMessage)
-        Assert.Throws(Of InvalidOperationException)(Function() CustomerManager.GetUserProfilerToService(code))
+        For Each personalization In {CustomerManager.GetPersonalizationByUserId(undated.UserId), CustomerManager.GetPersonalizationByAccessControler(code), CustomerManager.GetUserProfilerToService(code)}
+            Assert.Equal(id, personalization.ClienteId)
+            Assert.Equal(Date.MinValue, personalization.ClienteNascimento)
+        Next
         Assert.Null(CustomerManager.GetUserProfilerToService(Guid.NewGuid()))
     End Sub
 
