@@ -481,25 +481,31 @@ END $$;
 
 -- ---------------------------------------------------------------- coupons
 
--- A coupon checked against an order and a postcode: whether it applies, its discount, free shipping and its ceiling.
+-- A coupon checked against an order and a postcode: whether it applies, why not (or the coupon's description), its
+-- discount, free shipping and its ceiling.
 CREATE OR REPLACE FUNCTION dbo.nsfn_orderscupom(cupom_codigo text, pedido bigint, cep text)
-RETURNS TABLE(cupomok boolean, cupomvalor numeric, cupomfretegratis boolean, cupomfretegratisbonus numeric)
+RETURNS TABLE(cupomok boolean, cupommsg text, cupomvalor numeric, cupomfretegratis boolean, cupomfretegratisbonus numeric)
 LANGUAGE plpgsql STABLE AS $$
 DECLARE
     c dbo.tb_cupons;
     v_subtotal numeric;
     v_email text;
     v_desconto numeric;
+    v_msg text;
     v_cep text := regexp_replace(coalesce(cep, ''), '[^0-9]', '', 'g');
 BEGIN
     SELECT * INTO c FROM dbo.tb_cupons x WHERE upper(x.cupomcodigo) = upper(trim(cupom_codigo)) ORDER BY x.cupomid LIMIT 1;
     SELECT t.subtotal, cl.clienteemail INTO v_subtotal, v_email
     FROM dbo.nsvw_totais t LEFT JOIN dbo.tb_clientes cl ON cl.clienteid = t.clienteid WHERE t.pedidoid = pedido;
-    IF c.cupomid IS NULL OR v_subtotal IS NULL OR c.cupomutilizado
-       OR dbo.getdate() NOT BETWEEN c.cupomdatavalidadeini AND c.cupomdatavalidadefim
-       OR v_subtotal < c.cupommincompra
-       OR (coalesce(c.cupomemail, '') <> '' AND lower(c.cupomemail) IS DISTINCT FROM lower(v_email)) THEN
-        RETURN QUERY SELECT false, 0::numeric(19,4), false, 0::numeric(19,4);
+    v_msg := CASE WHEN c.cupomid IS NULL THEN 'Cupom inexistente.'
+        WHEN v_subtotal IS NULL THEN 'Pedido não encontrado.'
+        WHEN c.cupomutilizado THEN 'Cupom já utilizado.'
+        WHEN dbo.getdate() NOT BETWEEN c.cupomdatavalidadeini AND c.cupomdatavalidadefim THEN 'Cupom fora do período de validade.'
+        WHEN v_subtotal < c.cupommincompra THEN 'Valor da compra abaixo do mínimo exigido pelo cupom.'
+        WHEN coalesce(c.cupomemail, '') <> '' AND lower(c.cupomemail) IS DISTINCT FROM lower(v_email) THEN 'Cupom reservado a outro cliente.'
+    END;
+    IF v_msg IS NOT NULL THEN
+        RETURN QUERY SELECT false, v_msg, 0::numeric(19,4), false, 0::numeric(19,4);
         RETURN;
     END IF;
     IF c.cupomtipovalor = 2 THEN
@@ -513,7 +519,7 @@ BEGIN
     ELSE
         v_desconto := c.cupomvalor;
     END IF;
-    RETURN QUERY SELECT true, least(v_desconto, v_subtotal)::numeric(19,4),
+    RETURN QUERY SELECT true, c.cupomdescricao::text, least(v_desconto, v_subtotal)::numeric(19,4),
         c.cupomfretegratis AND v_cep <> ''
             AND (coalesce(c.cupomfretegratiscepini, '') = '' OR v_cep >= c.cupomfretegratiscepini)
             AND (coalesce(c.cupomfretegratiscepfim, '') = '' OR v_cep <= c.cupomfretegratiscepfim),
@@ -522,7 +528,7 @@ END $$;
 
 -- A coupon checked against an order and the order's delivery postcode.
 CREATE OR REPLACE FUNCTION dbo.nsp_cupom_calc(cupom_codigo text, id_pedido bigint)
-RETURNS TABLE(cupomok boolean, cupomvalor numeric, cupomfretegratis boolean, cupomfretegratisbonus numeric)
+RETURNS TABLE(cupomok boolean, cupommsg text, cupomvalor numeric, cupomfretegratis boolean, cupomfretegratisbonus numeric)
 LANGUAGE sql STABLE AS $$
     SELECT * FROM dbo.nsfn_orderscupom(nsp_cupom_calc.cupom_codigo, nsp_cupom_calc.id_pedido,
         (SELECT p.endentregacep FROM dbo.tb_pedidos p WHERE p.pedidoid = nsp_cupom_calc.id_pedido));
@@ -530,7 +536,7 @@ $$;
 
 -- A coupon checked against an order's cart and a postcode the customer typed.
 CREATE OR REPLACE FUNCTION dbo.nsp_cupom_calc_basket(cupom_codigo text, id_pedido bigint, cep text)
-RETURNS TABLE(cupomok boolean, cupomvalor numeric, cupomfretegratis boolean, cupomfretegratisbonus numeric)
+RETURNS TABLE(cupomok boolean, cupommsg text, cupomvalor numeric, cupomfretegratis boolean, cupomfretegratisbonus numeric)
 LANGUAGE sql STABLE AS $$
     SELECT * FROM dbo.nsfn_orderscupom(nsp_cupom_calc_basket.cupom_codigo, nsp_cupom_calc_basket.id_pedido, nsp_cupom_calc_basket.cep);
 $$;

@@ -6,8 +6,9 @@ Public Class CouponTests
     ''' <summary>A coupon valid from desde to ate days from today (value type 1 R$, 2 %, 3 % by discount group; group 2 gets grupo2 %).</summary>
     Private Shared Sub AddCoupon(ByVal codigo As String, ByVal tipoValor As Integer, ByVal valor As Decimal, Optional ByVal minCompra As Decimal = 0D,
                                  Optional ByVal desde As Integer = -1, Optional ByVal ate As Integer = 1, Optional ByVal email As String = Nothing,
-                                 Optional ByVal freteGratis As Boolean = False, Optional ByVal tipo As Integer = 2, Optional ByVal grupo2 As Decimal = 0D)
-        InsertRow("Tb_Cupons", "cupomCodigo", codigo, "cupomTipo", tipo, "cupomEmail", email, "cupomTipoValor", tipoValor, "cupomValor", valor,
+                                 Optional ByVal freteGratis As Boolean = False, Optional ByVal tipo As Integer = 2, Optional ByVal grupo2 As Decimal = 0D,
+                                 Optional ByVal descricao As String = Nothing)
+        InsertRow("Tb_Cupons", "cupomCodigo", codigo, "cupomDescricao", descricao, "cupomTipo", tipo, "cupomEmail", email, "cupomTipoValor", tipoValor, "cupomValor", valor,
                   "cupomDescGrupo2", grupo2, "cupomMinCompra", minCompra, "cupomFreteGratis", freteGratis, "cupomFreteGratisCepIni", "13000000",
                   "cupomFreteGratisCepFim", "13999999", "cupomFreteGratisBonus", 20D, "cupomDataValidadeIni", Date.Now.AddDays(desde), "cupomDataValidadeFim", Date.Now.AddDays(ate))
     End Sub
@@ -17,10 +18,11 @@ Public Class CouponTests
         ClearOrderTables("Tb_Cupons")
         AddOrder(1)
         AddItem(1, 10, 2, 50D)
-        AddCoupon("DESC10", 1, 10D)
+        AddCoupon("DESC10", 1, 10D, descricao:="R$ 10 de desconto")
 
         Dim result = Cupom.Calculate("desc10", 1)
         Assert.Equal({True, False}, {result.cupomOk.Value, result.cupomFreteGratis.Value})
+        Assert.Equal("R$ 10 de desconto", result.cupomMsg)
         Assert.Equal(10D, result.cupomValor.Value)
         Assert.Equal(0, Cupom.UpdateOrder(1, 12D, 0D, "DESC10", result.cupomValor.Value))
 
@@ -47,9 +49,14 @@ Public Class CouponTests
 
         Assert.Equal(15D, Cupom.Calculate("P15", 1).cupomValor.Value)
         Assert.Equal(20D, Cupom.Calculate("G20", 1).cupomValor.Value)
+        ' Each refusal says which check refused it; order 9 does not exist.
+        Dim recusas As New List(Of String)
         For Each refused In {"VELHO", "FUTURO", "MIN150", "ANA", "NENHUM"}
-            Assert.False(Cupom.Calculate(refused, 1).cupomOk.Value)
+            Dim recusa = Cupom.Calculate(refused, 1)
+            Assert.False(recusa.cupomOk.Value)
+            recusas.Add(recusa.cupomMsg)
         Next
+        recusas.Add(Cupom.Calculate("P15", 9).cupomMsg)
         Assert.Equal(100D, Cupom.Calculate("ANA", 2).cupomValor.Value)
         Dim frete = Cupom.Calculate("FRETE", 1)
         Assert.True(frete.cupomFreteGratis.Value)
@@ -60,6 +67,9 @@ Public Class CouponTests
 
         Assert.Equal(0, Cupom.UpdateOrder(1, 0D, 0D, "UNICO", 5D))
         Assert.False(Cupom.Calculate("UNICO", 1).cupomOk.Value)
+        recusas.Add(Cupom.CalculateWithCep("UNICO", 1, "13010000").cupomMsg)
+        Assert.Equal({"Cupom fora do período de validade.", "Cupom fora do período de validade.", "Valor da compra abaixo do mínimo exigido pelo cupom.",
+                      "Cupom reservado a outro cliente.", "Cupom inexistente.", "Pedido não encontrado.", "Cupom já utilizado."}, recusas)
         Assert.Equal({-2, -3, -4, -1, -1}, {Cupom.UpdateOrder(0, 0D, 0D, "P15", 5D), Cupom.UpdateOrder(1, 0D, 0D, "", 5D), Cupom.UpdateOrder(1, 0D, 0D, "P15", 0D),
                                           Cupom.UpdateOrder(2, 0D, 0D, "P15", 5D), Cupom.UpdateOrder(9, 0D, 0D, "P15", 5D)})
     End Sub
