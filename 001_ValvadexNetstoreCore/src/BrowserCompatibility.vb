@@ -48,7 +48,7 @@ Public NotInheritable Class BrowserCompatibility
 
             Try
 
-                userAgent = HttpContext.Current.Request.UserAgent.ToUpperInvariant()
+                userAgent = If(HttpContext.Current.Request.UserAgent, String.Empty).ToUpperInvariant()
 
                 Try
                     e = [Enum].GetValues(GetType(UpLevel)).GetEnumerator()

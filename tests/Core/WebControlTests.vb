@@ -135,6 +135,7 @@ Public Class WebControlHelperTests
         Assert.True(BrowserCompatibility.IsUplevel)
         Web.Context()
         Assert.False(PageUtility.IsMobile())
+        Assert.False(BrowserCompatibility.IsUplevel)
         System.Web.HttpContext.Current = Nothing
         Assert.False(BrowserCompatibility.IsUplevel)
     End Sub
