@@ -24,7 +24,11 @@ Public NotInheritable Class PageUtility
         ' Strips the application root from the page's directory. appPath gets a trailing slash
         ' first so the result has no leading slash. Example: root "/shop" and directory
         ' "/shop/admin" give "admin".
-        Return sourcePage.TemplateSourceDirectory.Remove(0, appPath.Length)
+        Dim sourceDir As String = sourcePage.TemplateSourceDirectory
+        If sourceDir.Length < appPath.Length Then
+            Return String.Empty
+        End If
+        Return sourceDir.Remove(0, appPath.Length)
     End Function
 
     ''' <summary>
