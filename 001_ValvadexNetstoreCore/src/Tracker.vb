@@ -58,8 +58,9 @@ Public Class Tracker
                     Try
                         IncrementTracker(previousTrackerReq)
                         previousTrackerReq = currentTrackerReq
-                    Catch ex As ApplicationException
+                    Catch ex As Exception
                         trackerReqQueue.Enqueue(previousTrackerReq)
+                        trackerReqQueue.Enqueue(currentTrackerReq)
                         Throw ex
                     End Try
                 End If
@@ -71,7 +72,7 @@ Public Class Tracker
         If previousTrackerReq IsNot Nothing Then
             Try
                 IncrementTracker(previousTrackerReq)
-            Catch ex As ApplicationException
+            Catch ex As Exception
                 trackerReqQueue.Enqueue(previousTrackerReq)
                 Throw ex
             End Try
