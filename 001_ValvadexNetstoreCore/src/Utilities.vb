@@ -1120,10 +1120,10 @@ Public NotInheritable Class Utilities
         ' year must be the full year, because a two-digit value parses as a year in the first
         ' century and gives False. month must be 1 to 12, or the DateTime constructor throws
         ' ArgumentOutOfRangeException; non-numeric text throws FormatException. The limit is day 1
-        ' of the given month at midnight, so month 7 returns True only until the last day of month
-        ' 6 of that year.
+        ' of the month after the given one at midnight, so month 7 returns True until the last day
+        ' of month 7 of that year.
         Dim limitDate As New DateTime(Integer.Parse(year, CultureInfo.InvariantCulture), Integer.Parse(month, CultureInfo.InvariantCulture), 1, 0, 0, 0)
-        Dim result As Boolean = currentDate < limitDate
+        Dim result As Boolean = currentDate < limitDate.AddMonths(1)
 
         Return result
     End Function

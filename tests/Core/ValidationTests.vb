@@ -44,8 +44,9 @@ Public Class DocumentAndCardValidationTests
     End Sub
 
     <Fact>
-    Public Sub CardDateIsValidBeforeTheFirstOfItsMonth()
+    Public Sub CardDateIsValidUntilTheEndOfItsMonth()
         Dim nextMonth = Today.AddMonths(1)
+        Assert.True(Utilities.ValidateCreditCardDate(Today.Month.ToString(), Today.Year.ToString()))
         Dim lastMonth = Today.AddMonths(-1)
         Assert.True(Utilities.ValidateCreditCardDate(nextMonth.Month.ToString(), nextMonth.Year.ToString()))
         Assert.False(Utilities.ValidateCreditCardDate(lastMonth.Month.ToString("00"), lastMonth.Year.ToString()))
