@@ -12,6 +12,9 @@ Public Class CoreExtensionsTests
         Assert.Equal("cba", "abc".InverseOrder())
         Assert.Equal("Maria", "Maria da Silva".FirstName())
         Assert.Equal(String.Empty, CStr(Nothing).RemoveHtmlTags())
+        Assert.Equal("a &lt; b", "a &lt; b".EncodeForXml().UnencodeForXml())
+        Assert.Equal("C:\\pasta\n", ("C:\pasta" & vbLf).EncodeForJS())
+        Assert.Equal(29, Today.AddYears(-30).AddDays(1).ToString("dd/MM/yyyy").Personage())
     End Sub
 
     <Fact>

@@ -478,7 +478,7 @@ Public Module CoreExtensions
     Public Function IsSqlInjection(ByVal value As String) As Boolean
 
         Dim rx As New Regex( _
-            "^(script)|(&lt;)|(&gt;)|(%3c)|(%3e)|(SELECT) |(select) |(UPDATE) |(update) |(INSERT) |(insert) |(DELETE) |(delete) |(GRANT) |(grant) |(REVOKE) |(revoke) |(UNION) |(union) |(&amp;lt;)|(&amp;gt;)$")
+            "^(script)|(&lt;)|(&gt;)|(%3c)|(%3e)|(SELECT)\s|(select)\s|(UPDATE)\s|(update)\s|(INSERT)\s|(insert)\s|(DELETE)\s|(delete)\s|(GRANT)\s|(grant)\s|(REVOKE)\s|(revoke)\s|(UNION)\s|(union)\s|(&amp;lt;)|(&amp;gt;)$", RegexOptions.IgnoreCase)
 
         Return rx.IsMatch(value)
 
@@ -546,10 +546,13 @@ Public Module CoreExtensions
 
         Dim dtfi As Globalization.DateTimeFormatInfo = New Globalization.DateTimeFormatInfo()
         dtfi.ShortDatePattern = "dd/MM/yyyy"
-        ' Only the year parts are subtracted, and month and day are ignored. Text is read
-        ' day-first with the dd/MM/yyyy short date pattern, and text that cannot be parsed throws
-        ' FormatException.
-        Return CInt(DateTime.Now.Year - DateTime.Parse(personBirthday, dtfi).Year)
+        ' The year parts are subtracted, and one year is taken off if the birthday has not yet
+        ' come this year. Text is read day-first with the dd/MM/yyyy short date pattern, and text
+        ' that cannot be parsed throws FormatException.
+        Dim birthday As DateTime = DateTime.Parse(personBirthday, dtfi)
+        Dim age As Integer = DateTime.Now.Year - birthday.Year
+        If DateTime.Now.Date < birthday.Date.AddYears(age) Then age -= 1
+        Return age
 
     End Function
 
@@ -635,13 +638,13 @@ Public Module CoreExtensions
 
         If Not String.IsNullOrEmpty(value) Then
 
-            value = value.Replace("&amp;", "&")
             ' Reverses the five replacements of EncodeForXml. Nothing or an empty string is
             ' returned unchanged.
             value = value.Replace("&#39;", "'") _
                          .Replace("&lt;", "<") _
                          .Replace("&gt;", ">") _
                          .Replace("&quot;", """")
+            value = value.Replace("&amp;", "&")
 
         End If
 
@@ -661,8 +664,10 @@ Public Module CoreExtensions
 
         ' Quotes are written as the JavaScript hex escapes \x27 and \x22. Nothing throws
         ' NullReferenceException.
+        value = value.Replace("\", "\\")
         value = value.Replace("'", "\x27")
         value = value.Replace("""", "\x22")
+        value = value.Replace(vbCr, "\r").Replace(vbLf, "\n")
 
         Return value
 
