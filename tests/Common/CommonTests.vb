@@ -50,16 +50,16 @@ Public Class EncryptionAndHashTests
         Assert.Equal("ungWv48Bz+pBQUDeXa4iI7ADYaOWF3qctBD/YfIAFa0=", Hash.SHA256("abc", False))
         Assert.Equal("kAFQmDzST7DWlj99KOF/cg==", Hash.MD5("abc", False))
         Assert.Equal("kAFQmDzST7DWlj99KOF/cg==", EncryptDecrypt.MD5("abc"))
-        Assert.Equal("6b4146516d447a53543744576c6a39394b4f462f63673d3d", Hash.MD5("abc", True))
+        Assert.Equal("900150983cd24fb0d6963f7d28e17f72", Hash.MD5("abc", True))
         Assert.Equal(String.Empty, Hash.SHA512(String.Empty, False))
     End Sub
 
     <Fact>
-    Public Sub EachDigestComesInBase64OrAsTheHexOfThatText()
+    Public Sub EachDigestComesInBase64OrInHex()
         Assert.Equal("ywB1P0WjXou1oD1pmsZQBycsMqsO3tFjGotgWkP/W+2AhgcroefMI1i67KE0yCWn", Hash.SHA384("abc", False))
         Assert.Equal("3a81oZNherrMQXNJriBBMRLm+k6JqX6iCp7u5ktV05ohkpkqJ0/BqDa6PCOj/uu9RU1EI2Q86A4qmslPpUyknw==", Hash.SHA512("abc", False))
-        Assert.Equal("715a6b2b4e6b6347675771365069567865464443624a7a51324a303d", Hash.SHA1("abc", True))
-        Assert.Equal("756e6757763438427a2b704251554465586134694937414459614f57463371637442442f596649414661303d", Hash.SHA256("abc", True))
+        Assert.Equal("a9993e364706816aba3e25717850c26c9cd0d89d", Hash.SHA1("abc", True))
+        Assert.Equal("ba7816bf8f01cfea414140de5dae2223b00361a396177a9cb410ff61f20015ad", Hash.SHA256("abc", True))
     End Sub
 
     <Fact>
@@ -71,7 +71,7 @@ Public Class EncryptionAndHashTests
             Assert.Equal(Hash.SHA256("abc", True), Hash.SHA256("abc"))
             Assert.Equal(Hash.SHA384("abc", True), Hash.SHA384("abc"))
             Assert.Equal(Hash.SHA512("abc", True), Hash.SHA512("abc"))
-            Assert.Equal("6b4146516d447a53543744576c6a39394b4f462f63673d3d", Hash.MD5("abc"))
+            Assert.Equal("900150983cd24fb0d6963f7d28e17f72", Hash.MD5("abc"))
             Config.Hexa = False
             Assert.Equal("qZk+NkcGgWq6PiVxeFDCbJzQ2J0=", Hash.SHA1("abc"))
             Config.Encoding = Text.Encoding.Unicode
