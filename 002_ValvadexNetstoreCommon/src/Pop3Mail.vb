@@ -22,12 +22,15 @@ Public Class Pop3Mail
     Public Sub New(ByVal serverName As String)
 
         Try
-            ' Connects to port 110 without TLS. The Finally block has no Catch, so connection
-            ' failures propagate out of New. _cnct stays False unless the greeting starts with
+            ' Connects to port 110 without TLS. On a connection failure the client is closed and
+            ' the exception propagates out of New. _cnct stays False unless the greeting starts with
             ' "+OK".
             _stc.Connect(serverName, 110)
             _sns = _stc.GetStream()
             If Left(GetData(), 3) = "+OK" Then _cnct = True
+        Catch
+            _stc.Close()
+            Throw
         Finally
         End Try
 
