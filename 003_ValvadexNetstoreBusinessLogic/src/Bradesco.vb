@@ -10,15 +10,15 @@ Public Class Bradesco
 #Region " Propriedades Compartilhadas (Static) "
 
     ''' <summary>
-    ''' These fields are shared by every caller in the process. Each call of
+    ''' These fields are kept separately for each thread. Each call of
     ''' SpsRecuperaDadosPedido overwrites them, and a failed call can leave earlier values in
     ''' place, so read them only right after a call that returned 0.
     ''' </summary>
-    Private Shared m_SpsRecoverPedidoCodigo As String
-    Private Shared m_SpsRecoverPedidoReciboCliente As Boolean
-    Private Shared m_SpsRecoverPedidoClienteID As Integer
-    Private Shared m_SpsRecoverPedidoPagtoFinalizado As Boolean
-    Private Shared m_PedidoId As Int64
+    <ThreadStatic()> Private Shared m_SpsRecoverPedidoCodigo As String
+    <ThreadStatic()> Private Shared m_SpsRecoverPedidoReciboCliente As Boolean
+    <ThreadStatic()> Private Shared m_SpsRecoverPedidoClienteID As Integer
+    <ThreadStatic()> Private Shared m_SpsRecoverPedidoPagtoFinalizado As Boolean
+    <ThreadStatic()> Private Shared m_PedidoId As Int64
 
     Public Shared ReadOnly Property SpsRecoverPedidoCodigo() As String
         Get
