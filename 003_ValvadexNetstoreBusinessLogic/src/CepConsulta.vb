@@ -4,19 +4,19 @@ Imports Valvadex.Netstore.Dal
 #End Region
 
 ''' <summary>
-''' All state is Shared, so the address properties hold the result of the last GetItem call in
-''' the process and should be read right after that call.
+''' All state is Shared per thread, so the address properties hold the result of the last GetItem
+''' call on the current thread and should be read right after that call.
 ''' </summary>
 Public Class CepConsulta
 
 #Region "Attributes Fields"
-    Private Shared m_CEP As String = String.Empty
-    Private Shared m_TIPO As String = String.Empty
-    Private Shared m_LOGRADOURO As String = String.Empty
-    Private Shared m_COMPLEMENTO As String = String.Empty
-    Private Shared m_BAIRRO As String = String.Empty
-    Private Shared m_CIDADE As String = String.Empty
-    Private Shared m_UF As String = String.Empty
+    <ThreadStatic()> Private Shared m_CEP As String = String.Empty
+    <ThreadStatic()> Private Shared m_TIPO As String = String.Empty
+    <ThreadStatic()> Private Shared m_LOGRADOURO As String = String.Empty
+    <ThreadStatic()> Private Shared m_COMPLEMENTO As String = String.Empty
+    <ThreadStatic()> Private Shared m_BAIRRO As String = String.Empty
+    <ThreadStatic()> Private Shared m_CIDADE As String = String.Empty
+    <ThreadStatic()> Private Shared m_UF As String = String.Empty
 #End Region
 
 #Region "Properties Localizadora_rn"
