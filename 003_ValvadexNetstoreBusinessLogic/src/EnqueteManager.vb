@@ -95,6 +95,7 @@ Public Class EnqueteManager
                 End If
 
             Catch ex As Exception
+                m_ErrorMessage = ex.Message
             End Try
 
         End Using
