@@ -123,19 +123,22 @@ Public Class OrderManager
 	''' Verifica se todos os itens do pedido foram finalizados
 	''' </summary>
     Public Shared Function CheckOrderItemsStatusClosed(ByVal _orderID As Int64) As Boolean
+        m_ErrorMessage = String.Empty
 
         Using dc As NetstoreObjectsDataContext = New NetstoreObjectsDataContext()
             Dim itemId As Int64
 
             Try
-                itemId = (From p In dc.Tb_Pedidos_Itens Where p.pedidoID = _orderID And p.itemPedidoFinalizado = True Select foundItemID = p.itemID).FirstOrDefault
-                If itemId > 0 Then
+                itemId = (From p In dc.Tb_Pedidos_Itens Where p.pedidoID = _orderID And p.itemPedidoFinalizado = True Select foundItemID = p.itemID).Count()
+                Dim totalItems As Int64 = (From p In dc.Tb_Pedidos_Itens Where p.pedidoID = _orderID Select p).Count()
+                If itemId > 0 AndAlso itemId = totalItems Then
                     Return True
                 Else
                     Return False
                 End If
             Catch ex As Exception
                 m_ErrorMessage = "Erro ao ler dados do carrinho de compras."
+                ErrorSignal.FromCurrentContext().Raise(ex)
                 Return False
             End Try
         End Using

@@ -62,6 +62,8 @@ Public Class OrderManagerTests
         Assert.True(OrderManager.CheckOrderStatusClosed(1))
         Assert.True(OrderManager.CheckOrderStatusClosed(1, 5))
         Assert.True(OrderManager.CheckOrderItemsStatusClosed(1))
+        AddItem(1, 11, 1, 10D)
+        Assert.False(OrderManager.CheckOrderItemsStatusClosed(1))
         For Each refused In {OrderManager.UpdateOrderClienteID(1, 6), OrderManager.UpdateOrderDefaultDeliveryAddress(1, 5), OrderManager.UpdateOrderDeliveryAddress(1, 9, 3, 1)}
             Assert.False(refused)
             Assert.Equal("Pedido já foi finalizado.", OrderManager.ErrorMessage)
