@@ -138,9 +138,12 @@ Public Class ProdutosImagens
             Try
                 Dim i As Integer
                 ' Replace mode expects every slot to already have a row. First throws at the
-                ' first empty slot, and the slots before it stay replaced, because each delete
-                ' and insert is submitted on its own.
+                ' first empty slot, and because all deletes and inserts run in one transaction,
+                ' no slot is replaced in that case.
                 If _firstDelete Then
+                    dataContext.Connection.Open()
+                    Using tx = dataContext.Connection.BeginTransaction()
+                    dataContext.Transaction = tx
                     For i = 1 To 6
                         dataContext.Tb_Produtos_Medias.DeleteOnSubmit((From m In dataContext.Tb_Produtos_Medias _
                             Where m.produtoID = _produtoID _
@@ -159,6 +162,8 @@ Public Class ProdutosImagens
                         dataContext.Tb_Produtos_Medias.InsertOnSubmit(imag)
                         dataContext.SubmitChanges()
                     Next
+                    tx.Commit()
+                    End Using
                 Else
                     ' Fill mode adds rows only to empty slots and leaves existing ones
                     ' untouched.

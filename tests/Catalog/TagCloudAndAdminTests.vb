@@ -84,7 +84,7 @@ Public Class TagCloudAndAdminTests
         Assert.Equal(6, ProdutosImagens.PendingCheck(60))
         Execute("DELETE FROM Tb_Produtos_Media WHERE mediaTypeID = 4")
         Assert.False(ProdutosImagens.InsertItemsPhotoMatriz("outra.jpg", 60, True))
-        Assert.Equal(3, CInt(Scalar("SELECT COUNT(*) FROM Tb_Produtos_Media WHERE produtoMediaFileName = 'outra.jpg'")))
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Tb_Produtos_Media WHERE produtoMediaFileName = 'outra.jpg'")))
         Assert.False(ProdutosImagens.DeleteItem(999))
         Assert.False(ProdutosImagens.UpdateItem(999, 1, "x.jpg", 60))
         Assert.False(ProdutosInformacoes.UpdateItem(999, 60, 1, "x"))
