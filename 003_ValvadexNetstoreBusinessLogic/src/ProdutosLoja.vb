@@ -152,11 +152,11 @@ Public Class ProdutosLoja
     Dim prods As List(Of nsvw_ProdutosVitrine) = Nothing
     Dim itens As Object = Nothing
 
-    ' Example key: profile 7, 10 items, size 145, 30 minutes gives "ProdutosVitrine_7_10_145_30".
-    ' The key holds no _orderBy, so calls that differ only in order share one entry.
+    ' Example key: profile 7, 10 items, size 145, 30 minutes, "NEWID()" gives
+    ' "ProdutosVitrine_7_10_145_30_NEWID()". The key holds _orderBy, so each order has its own entry.
     Dim cacheKey As String = String.Format(CultureInfo.InvariantCulture, _
-     "ProdutosVitrine_{0}_{1}_{2}_{3}", _
-     New String() {_clienteProfileID.ToString(), _qtdProdutos.ToString(), _pictureSize.ToString(), _cacheTime.ToString()})
+     "ProdutosVitrine_{0}_{1}_{2}_{3}_{4}", _
+     New String() {_clienteProfileID.ToString(), _qtdProdutos.ToString(), _pictureSize.ToString(), _cacheTime.ToString(), _orderBy})
 
     itens = bm.GetData(cacheKey)
     If (Not (itens Is Nothing)) AndAlso (itens.GetType() Is GetType(List(Of nsvw_ProdutosVitrine))) Then
@@ -302,7 +302,7 @@ Public Class ProdutosLoja
     Dim itens As Object = Nothing
 
     ' Example: profile 7, 10 items, size 145, 30 minutes, True gives
-    ' "ProdutosVitrine_7_10_145_30_True". The fifth part keeps this key apart from the four-part
+    ' "ProdutosVitrine_7_10_145_30_True". The True or False fifth part keeps this key apart from the
     ' ordered showcase keys.
     Dim cacheKey As String = String.Format(CultureInfo.InvariantCulture, _
      "ProdutosVitrine_{0}_{1}_{2}_{3}_{4}", _

@@ -48,7 +48,6 @@ Public Class ShowcaseTests
             {"produtoNome ASC", {31, 30, 33}}, {"produtoNome DESC", {33, 30, 31}},
             {"produtoDataCad ASC", {30, 31, 33}}, {"produtoDataCad DESC", {33, 31, 30}}}
         For Each order In orders
-            CacheFactory.GetCacheManager("Cache Manager").Flush()
             Assert.Equal(order.Value, ProdutosLoja.GetItensVitrineFromCache(1, 10, 145, order.Key, 10).Select(Function(p) p.produtoID))
         Next
         CacheFactory.GetCacheManager("Cache Manager").Flush()
