@@ -3,17 +3,18 @@ Imports Microsoft.Practices.EnterpriseLibrary.Caching
 Imports System.Configuration
 ''' <summary>
 ''' Runs a product search and maps each match into ProdutosPrateleiraModel. Its state is kept in
-''' Shared fields, so every caller and thread sees the values left by the most recent call.
+''' thread-static Shared fields, so each thread sees the values left by its own most recent call.
 ''' </summary>
 Public Class ProdutosPrateleiraSphinx
 
 #Region " Member Variables "
 
     ''' <summary>
-    ''' Updated only by a query with at least one hit. A query with none leaves the previous count
-    ''' in place.
+    ''' Updated by every query that completes, including one with no hits.
     ''' </summary>
+    <ThreadStatic()> _
     Private Shared m_TotalRecords As Integer
+    <ThreadStatic()> _
     Private Shared m_ErrorMessage As String
 
 
@@ -134,7 +135,7 @@ Public Class ProdutosPrateleiraSphinx
 
         ' Save the total records
         If Not (hitCount Is Nothing) Then
-            If (hitCount > 0) Then
+            If (hitCount >= 0) Then
                 ' Set the Total Count of Records
                 m_TotalRecords = hitCount.Value
             End If

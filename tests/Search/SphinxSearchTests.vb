@@ -41,7 +41,7 @@ Public Class SphinxSearchTests
         Assert.Equal(New Date(2020, 1, 1), sapato.ProdutoNewFromDate)
 
         Assert.Null(ProdutosPrateleiraSphinx.GetSearchListFromCache(4, 0, "bicicleta", 0, 0, ""))
-        Assert.Equal(2, ProdutosPrateleiraSphinx.TotalRecords)
+        Assert.Equal(0, ProdutosPrateleiraSphinx.TotalRecords)
     End Sub
 
 End Class
