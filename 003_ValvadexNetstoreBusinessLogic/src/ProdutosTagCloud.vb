@@ -21,6 +21,15 @@ Public Class ProdutosTagCloud
     End Property
 
     '*****************************************************************************
+    '** Removes the cached tag list of a product
+    '*****************************************************************************
+    Private Shared Sub RemoveCachedTags(ByVal _produtoID As Integer)
+        Dim cache As Microsoft.Practices.EnterpriseLibrary.Caching.ICacheManager = Microsoft.Practices.EnterpriseLibrary.Caching.CacheFactory.GetCacheManager("Cache Manager")
+        cache.Remove(String.Format(System.Globalization.CultureInfo.InvariantCulture, _
+                                   "ProdutoTagCloud{0}", _produtoID))
+    End Sub
+
+    '*****************************************************************************
     '** Get a Tb_Produtos_TagCloud by tagID
     '*****************************************************************************
     Public Shared Function GetItemByID(ByVal _tagID As Integer) As List(Of Tb_Produtos_TagCloud)
@@ -161,6 +170,7 @@ Public Class ProdutosTagCloud
 
                 'save the changes to the database
                 db.SubmitChanges()
+                RemoveCachedTags(c.produtoID)
 
                 'return success
                 Return True
@@ -206,6 +216,7 @@ Public Class ProdutosTagCloud
                 ' SubmitChanges writes both rows in one transaction, so neither row is kept if
                 ' one insert fails.
                 db.SubmitChanges()
+                RemoveCachedTags(_produtoID)
 
                 'return success
                 Return True
@@ -251,6 +262,7 @@ Public Class ProdutosTagCloud
                         et.tagID = tag.tagID
                         db.Tb_Produtos_TagCloud_Clientes.InsertOnSubmit(et)
                         db.SubmitChanges()
+                        RemoveCachedTags(_produtoID)
                         m_ErrorMessage = String.Empty
                         Return True
 
@@ -277,6 +289,7 @@ Public Class ProdutosTagCloud
                 'Submit the changes to the database
                 db.Tb_Produtos_TagClouds.InsertOnSubmit(c)
                 db.SubmitChanges()
+                RemoveCachedTags(_produtoID)
                 m_ErrorMessage = String.Empty
 
                 Return True
@@ -305,11 +318,16 @@ Public Class ProdutosTagCloud
                 Where t.tagID = _tagID _
                 Select t
 
+                Dim produtoIDs = (From t In c Select t.produtoID).Distinct().ToList()
+
                 'delete the tags
                 db.Tb_Produtos_TagClouds.DeleteAllOnSubmit(c)
 
                 'save the changes to the database
                 db.SubmitChanges()
+                For Each id In produtoIDs
+                    RemoveCachedTags(id)
+                Next
                 'return success
                 Return True
 

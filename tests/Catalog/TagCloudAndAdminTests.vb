@@ -16,6 +16,7 @@ Public Class TagCloudAndAdminTests
         Dim tagId = cloud.Single(Function(t) t.tagName = "decoração").tagID
         Assert.True(ProdutosTagCloud.UpdateItem(tagId, "decor"))
         Assert.Equal("decor", ProdutosTagCloud.GetItemByID(tagId).Single().tagName)
+        Assert.Equal({"decor:2", "sala:1"}, ProdutosTagCloud.GetTagsByProductID(50).Select(Function(t) t.tagName & ":" & t.countUsers).OrderBy(Function(s) s))
         Assert.Equal(2, ProdutosTagCloud.GetListByProductID(50).Count)
         Assert.True(ProdutosTagCloud.DeleteItem(tagId))
         Assert.Equal(1, ProdutosTagCloud.PendingCheck(50))
