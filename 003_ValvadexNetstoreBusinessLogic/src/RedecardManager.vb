@@ -8,24 +8,24 @@ Imports Valvadex.Netstore.VbLinqExtensions
 #End Region
 
 ''' <summary>
-''' All members are Shared, so every field holds the result of the last call made by any caller in
-''' the process, not per request.
+''' All members are Shared. The Retorno fields are kept per thread; ErrorMessage holds the result of
+''' the last call made by any caller in the process, not per request.
 ''' </summary>
 Public NotInheritable Class RedecardManager
 #Region " Properties & Attributes "
 
     Private Shared m_ErrorMessage As String = String.Empty
-    Private Shared m_Ret_RC_TOTAL As String = String.Empty
-    Private Shared m_Ret_RC_DISTRIBUIDOR As String = String.Empty
-    Private Shared m_Ret_RC_PARCELAS As String = String.Empty
-    Private Shared m_Ret_RC_TRANSORIG As String = String.Empty
-    Private Shared m_Ret_RC_DATA_TRAN As String = String.Empty
-    Private Shared m_Ret_RC_PedidoCodigo As String = String.Empty
-    Private Shared m_valorRetorno As Integer
-    Private Shared m_Ret_RC_ReciboCliente As Boolean
-    Private Shared m_Ret_RC_ClienteID As Integer
-    Private Shared m_Ret_RC_PedidoFinalizado As Boolean
-    Private Shared m_Ret_PagtoID As Integer
+    <ThreadStatic()> Private Shared m_Ret_RC_TOTAL As String = String.Empty
+    <ThreadStatic()> Private Shared m_Ret_RC_DISTRIBUIDOR As String = String.Empty
+    <ThreadStatic()> Private Shared m_Ret_RC_PARCELAS As String = String.Empty
+    <ThreadStatic()> Private Shared m_Ret_RC_TRANSORIG As String = String.Empty
+    <ThreadStatic()> Private Shared m_Ret_RC_DATA_TRAN As String = String.Empty
+    <ThreadStatic()> Private Shared m_Ret_RC_PedidoCodigo As String = String.Empty
+    <ThreadStatic()> Private Shared m_valorRetorno As Integer
+    <ThreadStatic()> Private Shared m_Ret_RC_ReciboCliente As Boolean
+    <ThreadStatic()> Private Shared m_Ret_RC_ClienteID As Integer
+    <ThreadStatic()> Private Shared m_Ret_RC_PedidoFinalizado As Boolean
+    <ThreadStatic()> Private Shared m_Ret_PagtoID As Integer
 
     Public Shared ReadOnly Property ErrorMessage() As String
         Get
