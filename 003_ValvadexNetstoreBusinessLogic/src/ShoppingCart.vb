@@ -12,15 +12,15 @@ Imports Valvadex.Netstore.Dal
 Public Class ShoppingCart
 
   ''' <summary>
-  ''' Shared by every caller and thread, so it holds the last message written by any method. Only
-  ''' some methods clear it on success, so read it right after a call that returned a failure
+  ''' Kept per thread, so it holds the last message written by any method on the calling thread.
+  ''' Only some methods clear it on success, so read it right after a call that returned a failure
   ''' value.
   ''' </summary>
-  Private Shared m_ErrorMessage As String = String.Empty
+  <ThreadStatic()> Private Shared m_ErrorMessage As String
 
   Public Shared ReadOnly Property ErrorMessage() As String
     Get
-      Return m_ErrorMessage
+      Return If(m_ErrorMessage, String.Empty)
     End Get
   End Property
 
@@ -366,10 +366,10 @@ Public Class ShoppingCart
             ' A maximum of 0 drives the quantity to 0 above, and then the line keeps its
             ' previous quantity instead of being updated.
             If m_quantity > 0 Then
-              ' Raise to the minimum only when it is above 1 and not below the stock figure.
-              ' With min 3 and stock 10 a request of 2 stays 2; with min 3 and stock 2 it
-              ' becomes 3.
-              If m_quantity < m_minPerOrder AndAlso m_minPerOrder > 1 AndAlso m_minPerOrder >= tempQuantity Then m_quantity = m_minPerOrder
+              ' Raise to the minimum only when it is above 1 and not above the stock figure.
+              ' With min 3 and stock 10 a request of 2 becomes 3; with min 3 and stock 2 it
+              ' stays 2.
+              If m_quantity < m_minPerOrder AndAlso m_minPerOrder > 1 AndAlso m_minPerOrder <= tempQuantity Then m_quantity = m_minPerOrder
               item.itemQuantidade = m_quantity
             End If
           End If
@@ -462,8 +462,8 @@ Public Class ShoppingCart
         If Not query Is Nothing AndAlso query.Count > 0 Then
           Dim i As Integer = 1
           For Each item In query
-            str.AppendFormat(CultureInfo.InvariantCulture, "<input type=""hidden"" name=""item_id_{0}"" value=""{1}"" />{2}", i, item.produtoSKU, Environment.NewLine)
-            str.AppendFormat(CultureInfo.InvariantCulture, "<input type=""hidden"" name=""item_descr_{0}"" value=""{1}"" />{2}", i, Left(item.itemDescricao.RemoveHtmlTags(), 100), Environment.NewLine)
+            str.AppendFormat(CultureInfo.InvariantCulture, "<input type=""hidden"" name=""item_id_{0}"" value=""{1}"" />{2}", i, item.produtoSKU.EncodeForXml(), Environment.NewLine)
+            str.AppendFormat(CultureInfo.InvariantCulture, "<input type=""hidden"" name=""item_descr_{0}"" value=""{1}"" />{2}", i, Left(item.itemDescricao.RemoveHtmlTags(), 100).EncodeForXml(), Environment.NewLine)
             str.AppendFormat(CultureInfo.InvariantCulture, "<input type=""hidden"" name=""item_quant_{0}"" value=""{1}"" />{2}", i, item.itemQuantidade, Environment.NewLine)
             ' Unit price is the line total divided by quantity, rounded to 2 places, with both
             ' separators removed to give whole cents. For example, 1234.5 becomes "1.234,50" and
@@ -513,8 +513,8 @@ Public Class ShoppingCart
         If query.Count > 0 Then
           Dim i As Integer = 1
           For Each item In query
-            str.AppendFormat(CultureInfo.InvariantCulture, "<input type=""hidden"" name=""produto_codigo_{0}"" value=""{1}"">{2}", i, item.produtoSKU, Environment.NewLine)
-            str.AppendFormat(CultureInfo.InvariantCulture, "<input type=""hidden"" name=""produto_descricao_{0}"" value=""{1}"">{2}", i, Left(item.itemDescricao.RemoveHtmlTags().RemoveAccents(), 100), Environment.NewLine)
+            str.AppendFormat(CultureInfo.InvariantCulture, "<input type=""hidden"" name=""produto_codigo_{0}"" value=""{1}"">{2}", i, item.produtoSKU.EncodeForXml(), Environment.NewLine)
+            str.AppendFormat(CultureInfo.InvariantCulture, "<input type=""hidden"" name=""produto_descricao_{0}"" value=""{1}"">{2}", i, Left(item.itemDescricao.RemoveHtmlTags().RemoveAccents(), 100).EncodeForXml(), Environment.NewLine)
             str.AppendFormat(CultureInfo.InvariantCulture, "<input type=""hidden"" name=""produto_qtde_{0}"" value=""{1}"">{2}", i, item.itemQuantidade, Environment.NewLine)
             ' Expects the current culture to group with "." and use "," for decimals. For
             ' example, 1234.5 becomes "1.234,50" and then "1234.50".

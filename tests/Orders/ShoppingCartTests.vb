@@ -57,6 +57,8 @@ Public Class ShoppingCartTests
 
         Assert.True(ShoppingCart.UpdateItemQuantity(1, 30, 6, maxPerOrder, minPerOrder))
         Assert.Equal({4, 3}, {maxPerOrder, minPerOrder})
+        Assert.True(ShoppingCart.UpdateItemQuantity(1, 30, 2, maxPerOrder, minPerOrder))
+        Assert.Equal(3, CInt(Scalar("SELECT itemQuantidade FROM Tb_Pedidos_Itens WHERE produtoID = 30")))
         Assert.False(ShoppingCart.UpdateItemQuantity(1, 99, 1, maxPerOrder, minPerOrder))
         Assert.Equal("Produto ID não localizado.", ShoppingCart.ErrorMessage)
 
@@ -119,6 +121,9 @@ Public Class ShoppingCartTests
             Assert.StartsWith("pageTrack._addTrans(""1"", ""Loja \u0027A\u0027"", ""1234.50"", ""0.00"", ""0.00"", ""Campinas"", ""SP"", ""BRASIL"");" & vbCrLf &
                               "pageTrack._addItem(""1"", ""SKU50"", ""Produto 50"", """", ""617.25"", ""2"");", ShoppingCart.GetItemsGoogleAnalytics(1, "Loja 'A'"))
 
+            Execute("UPDATE Tb_Pedidos_Itens SET itemDescricao = 'TV 32""'")
+            Assert.Contains("name=""item_descr_1"" value=""TV 32&quot;""", ShoppingCart.GetItemsPagSeguro(1))
+            Assert.Contains("name=""produto_descricao_1"" value=""TV 32&quot;""", ShoppingCart.GetItemsPagamentoDigital(1))
             Assert.Throws(Of ApplicationException)(Function() ShoppingCart.GetItemsPagSeguro(2))
             Assert.Throws(Of ApplicationException)(Function() ShoppingCart.GetItemsPagamentoDigital(2))
             Assert.Equal("Carrinho de compras vazio!", ShoppingCart.ErrorMessage)
