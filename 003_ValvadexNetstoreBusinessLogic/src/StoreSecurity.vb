@@ -2,18 +2,27 @@ Imports Valvadex.Netstore.Dal
 
 Public Class StoreSecurity
 #Region " Private Members "
-    Private Shared m_ClienteId As Integer
-    Private Shared m_ClientePerfilId As Integer
-    Private Shared m_ClientePassword As String = String.Empty
-    Private Shared m_ClienteNome As String = String.Empty
-    Private Shared m_ClienteTipoPessoa As String = String.Empty
-    Private Shared m_ClienteAgendaLembrar As Boolean
-    Private Shared m_ClienteAgendaDias As Integer = 10
-    Private Shared m_ClienteBloqueado As Boolean
-    Private Shared m_ClienteAprovado As Boolean
-    Private Shared m_ErrorMessage As String
+    <ThreadStatic()> Private Shared m_ClienteId As Integer
+    <ThreadStatic()> Private Shared m_ClientePerfilId As Integer
+    <ThreadStatic()> Private Shared m_ClientePassword As String
+    <ThreadStatic()> Private Shared m_ClienteNome As String
+    <ThreadStatic()> Private Shared m_ClienteTipoPessoa As String
+    <ThreadStatic()> Private Shared m_ClienteAgendaLembrar As Boolean
+    <ThreadStatic()> Private Shared m_ClienteAgendaDias As Integer
+    <ThreadStatic()> Private Shared m_ClienteBloqueado As Boolean
+    <ThreadStatic()> Private Shared m_ClienteAprovado As Boolean
+    <ThreadStatic()> Private Shared m_ErrorMessage As String
 
     Public Shared Sub GetClientData(ByVal userName As String)
+        m_ClienteId = 0
+        m_ClientePerfilId = 0
+        m_ClientePassword = String.Empty
+        m_ClienteNome = String.Empty
+        m_ClienteTipoPessoa = String.Empty
+        m_ClienteAgendaLembrar = False
+        m_ClienteAgendaDias = 10
+        m_ClienteBloqueado = False
+        m_ClienteAprovado = False
         ' Declare managed data object.
         Using db As New NetstoreObjectsDataContext()
             Try

@@ -184,6 +184,7 @@ Public Class CustomerTests
 
         StoreSecurity.GetClientData("ninguem@loja.com.br")
         Assert.Equal("Usuário não localizado.", StoreSecurity.ErrorMessage)
+        Assert.Equal({"0", ""}, {StoreSecurity.ClienteId.ToString(), StoreSecurity.ClientePassword})
     End Sub
 
     <Fact>
