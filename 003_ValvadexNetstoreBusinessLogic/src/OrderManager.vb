@@ -3,13 +3,13 @@ Imports Valvadex.Netstore.Common
 Imports Elmah
 
 Public Class OrderManager
-	Private Shared m_orderID As Int64
-	Private Shared m_ErrorMessage As String = String.Empty
-    Private Shared m_orderGuid As String = String.Empty
-	Private Shared m_customerID As Integer = 0
-	Private Shared m_orderFinished As Boolean = False
-    Private Shared m_pedidoCodigoTemp As String = String.Empty
-    Private Shared m_customerAccessControler As String = String.Empty
+	<ThreadStatic()> Private Shared m_orderID As Int64
+	<ThreadStatic()> Private Shared m_ErrorMessage As String = String.Empty
+    <ThreadStatic()> Private Shared m_orderGuid As String = String.Empty
+	<ThreadStatic()> Private Shared m_customerID As Integer = 0
+	<ThreadStatic()> Private Shared m_orderFinished As Boolean = False
+    <ThreadStatic()> Private Shared m_pedidoCodigoTemp As String = String.Empty
+    <ThreadStatic()> Private Shared m_customerAccessControler As String = String.Empty
 
 #Region "Properties"
 

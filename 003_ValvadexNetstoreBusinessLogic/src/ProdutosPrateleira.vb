@@ -9,14 +9,14 @@ Imports System.Text
 Public Class ProdutosPrateleira
 
     ''' <summary>
-    ''' This holds the message of the last failed query across all callers.
+    ''' This holds the message of the last failed query on the calling thread.
     ''' </summary>
-    Private Shared m_ErrorMessage As String
+    <ThreadStatic()> Private Shared m_ErrorMessage As String
     ''' <summary>
-    ''' There is one value for the whole application, set by whichever list call last found a
-    ''' positive total.
+    ''' There is one value for each thread, set by the last list call on it that found a total,
+    ''' zero included.
     ''' </summary>
-    Private Shared m_TotalRecords As Integer
+    <ThreadStatic()> Private Shared m_TotalRecords As Integer
 
     Public Shared ReadOnly Property ErrorMessage() As String
         Get
@@ -139,9 +139,8 @@ Public Class ProdutosPrateleira
                 End Try
             End Using
         End If
-        ' A zero or missing total leaves TotalRecords holding the value from the previous
-        ' call.
-        If totalRegs.HasValue AndAlso totalRegs > 0 Then
+        ' A missing total leaves TotalRecords holding the value from the previous call.
+        If totalRegs.HasValue AndAlso totalRegs >= 0 Then
             m_TotalRecords = CType(totalRegs, Integer)
         End If
         Return retList
@@ -217,7 +216,7 @@ Public Class ProdutosPrateleira
                 End Try
             End Using
         End If
-        If totalRegs.HasValue AndAlso totalRegs > 0 Then
+        If totalRegs.HasValue AndAlso totalRegs >= 0 Then
             m_TotalRecords = CType(totalRegs, Integer)
         End If
         Return retList
@@ -288,7 +287,7 @@ Public Class ProdutosPrateleira
                 End Try
             End Using
         End If
-        If totalRegs.HasValue AndAlso totalRegs > 0 Then
+        If totalRegs.HasValue AndAlso totalRegs >= 0 Then
             m_TotalRecords = CType(totalRegs, Integer)
         End If
         Return retList
@@ -358,7 +357,7 @@ Public Class ProdutosPrateleira
                 End Try
             End Using
         End If
-        If totalRegs.HasValue AndAlso totalRegs > 0 Then
+        If totalRegs.HasValue AndAlso totalRegs >= 0 Then
             m_TotalRecords = CType(totalRegs, Integer)
         End If
         Return retList

@@ -56,7 +56,7 @@ Public Class ShelfTests
         Assert.Equal({43}, ProdutosPrateleira.GetSearchListFromCache(1, 5, "praia", 145, 0, 10, 10, "produtoNome ASC", ProdutosPrateleira.Operand.And).Select(Function(p) p.produtoID))
         Assert.Equal({44}, ProdutosPrateleira.GetSearchListFromCache(1, 5, "a meia", 145, 0, 10, 10, "produtoNome ASC", ProdutosPrateleira.Operand.And).Select(Function(p) p.produtoID))
         Assert.Null(ProdutosPrateleira.GetSearchListFromCache(1, 5, "sapato", 145, 0, 10, 10, "produtoNome ASC", ProdutosPrateleira.Operand.Or))
-        Assert.Equal(1, ProdutosPrateleira.TotalRecords)
+        Assert.Equal(0, ProdutosPrateleira.TotalRecords)
         Assert.Throws(Of ApplicationException)(Function() ProdutosPrateleira.GetSearchListFromCache(1, 5, "", 145, 0, 10, 10, "produtoNome ASC", ProdutosPrateleira.Operand.And))
 
         Assert.Null(ProdutosPrateleira.GetListFromCache(2, 5, 145, 0, 10, 10, "produtoID ASC"))

@@ -48,6 +48,13 @@ Public Class OrderSessionTests
             Assert.NotEqual(first.PedidoId, unknown.PedidoId)
             Assert.Equal(0, CInt(Scalar("SELECT parceiroID FROM Tb_Pedidos WHERE pedidoID = @p0", unknown.PedidoId)))
 
+            ' Another request reading its own order meanwhile leaves this request's order in place.
+            OrderManager.Recover(first.PedidoGuid)
+            Dim other As New Threading.Thread(Sub() OrderManager.Recover(unknown.PedidoGuid))
+            other.Start()
+            other.Join()
+            Assert.Equal(first.PedidoId, OrderManager.OrderID)
+
             Execute("UPDATE Tb_Pedidos_Pagamentos SET pedidoPagtoFinalizado = 1 WHERE pedidoID = @p0", first.PedidoId)
             context = NewRequest("12SID=" & first.PedidoGuid)
             Dim paid As New OrderSessionCookie()
