@@ -1,6 +1,6 @@
 -- db/01_tables.sql: the store's tables for PostgreSQL 15, in schema dbo.
 --
--- Derived from the LINQ to SQL mapping in 004_ValvadexNetstoreDal/src: every table class reached through
+-- Derived from the LINQ to SQL mapping in Valvadex.Netstore.Dal/src: every table class reached through
 -- GetTable(Of X) in NetstoreObjectsDataContext.vb (views nsvw_*/nsmvw_*, the RandomView view and *Result
 -- classes are left to later files). Column names, types, NOT NULL, IDENTITY, primary keys and rowversion
 -- columns come from the Column attributes' DbType (SQL Server types mapped to PostgreSQL's; IDENTITY as
