@@ -120,7 +120,7 @@ Public NotInheritable Class Utilities
         ' be a list, even an empty one. Each lookup takes the first row matching pagtoID and field
         ' name, and later duplicates are ignored.
         Dim pagto_BoletoDiasVencimento As String = (From item In formasPagamentoConfig _
-                              Where item.pagtoID = 0 AndAlso item.formaPagtoFieldName = "BoletoVencimento" _
+                              Where item.pagtoID = PaymentType.Boleto AndAlso item.formaPagtoFieldName = "BoletoVencimento" _
                               Select item.formaPagtoFieldValue).FirstOrDefault
         ' Only the boleto value is normalised; the deposit values below stay Nothing when their
         ' row is absent.
@@ -129,63 +129,63 @@ Public NotInheritable Class Utilities
         ' The fifteen deposit lookups all filter on pagtoID 5. The digit in the field name is the
         ' slot, 1 to 5, used by {BANCOn}, {AGENCIAn}, {CONTAn} and the bancoSelecionado switch.
         Dim pagto_DepositoBanco1 As String = (From item In formasPagamentoConfig _
-                                              Where item.pagtoID = 5 AndAlso item.formaPagtoFieldName = "DepositoBanco1" _
+                                              Where item.pagtoID = PaymentType.Deposito AndAlso item.formaPagtoFieldName = "DepositoBanco1" _
                                               Select item.formaPagtoFieldValue).FirstOrDefault
 
         Dim pagto_DepositoAgencia1 As String = (From item In formasPagamentoConfig _
-                                                Where item.pagtoID = 5 AndAlso item.formaPagtoFieldName = "DepositoAgencia1" _
+                                                Where item.pagtoID = PaymentType.Deposito AndAlso item.formaPagtoFieldName = "DepositoAgencia1" _
                                                 Select item.formaPagtoFieldValue).FirstOrDefault
 
         Dim pagto_DepositoConta1 As String = (From item In formasPagamentoConfig _
-                                              Where item.pagtoID = 5 AndAlso item.formaPagtoFieldName = "DepositoConta1" _
+                                              Where item.pagtoID = PaymentType.Deposito AndAlso item.formaPagtoFieldName = "DepositoConta1" _
                                               Select item.formaPagtoFieldValue).FirstOrDefault
 
         Dim pagto_DepositoBanco2 As String = (From item In formasPagamentoConfig _
-                                              Where item.pagtoID = 5 AndAlso item.formaPagtoFieldName = "DepositoBanco2" _
+                                              Where item.pagtoID = PaymentType.Deposito AndAlso item.formaPagtoFieldName = "DepositoBanco2" _
                                               Select item.formaPagtoFieldValue).FirstOrDefault
 
         Dim pagto_DepositoAgencia2 As String = (From item In formasPagamentoConfig _
-                                                Where item.pagtoID = 5 AndAlso item.formaPagtoFieldName = "DepositoAgencia2" _
+                                                Where item.pagtoID = PaymentType.Deposito AndAlso item.formaPagtoFieldName = "DepositoAgencia2" _
                                                 Select item.formaPagtoFieldValue).FirstOrDefault
 
         Dim pagto_DepositoConta2 As String = (From item In formasPagamentoConfig _
-                                              Where item.pagtoID = 5 AndAlso item.formaPagtoFieldName = "DepositoConta2" _
+                                              Where item.pagtoID = PaymentType.Deposito AndAlso item.formaPagtoFieldName = "DepositoConta2" _
                                               Select item.formaPagtoFieldValue).FirstOrDefault
 
         Dim pagto_DepositoBanco3 As String = (From item In formasPagamentoConfig _
-                                              Where item.pagtoID = 5 AndAlso item.formaPagtoFieldName = "DepositoBanco3" _
+                                              Where item.pagtoID = PaymentType.Deposito AndAlso item.formaPagtoFieldName = "DepositoBanco3" _
                                               Select item.formaPagtoFieldValue).FirstOrDefault
 
         Dim pagto_DepositoAgencia3 As String = (From item In formasPagamentoConfig _
-                                                Where item.pagtoID = 5 AndAlso item.formaPagtoFieldName = "DepositoAgencia3" _
+                                                Where item.pagtoID = PaymentType.Deposito AndAlso item.formaPagtoFieldName = "DepositoAgencia3" _
                                                 Select item.formaPagtoFieldValue).FirstOrDefault
 
         Dim pagto_DepositoConta3 As String = (From item In formasPagamentoConfig _
-                                              Where item.pagtoID = 5 AndAlso item.formaPagtoFieldName = "DepositoConta3" _
+                                              Where item.pagtoID = PaymentType.Deposito AndAlso item.formaPagtoFieldName = "DepositoConta3" _
                                               Select item.formaPagtoFieldValue).FirstOrDefault
 
         Dim pagto_DepositoBanco4 As String = (From item In formasPagamentoConfig _
-                                              Where item.pagtoID = 5 AndAlso item.formaPagtoFieldName = "DepositoBanco4" _
+                                              Where item.pagtoID = PaymentType.Deposito AndAlso item.formaPagtoFieldName = "DepositoBanco4" _
                                               Select item.formaPagtoFieldValue).FirstOrDefault
 
         Dim pagto_DepositoAgencia4 As String = (From item In formasPagamentoConfig _
-                                                Where item.pagtoID = 5 AndAlso item.formaPagtoFieldName = "DepositoAgencia4" _
+                                                Where item.pagtoID = PaymentType.Deposito AndAlso item.formaPagtoFieldName = "DepositoAgencia4" _
                                                 Select item.formaPagtoFieldValue).FirstOrDefault
 
         Dim pagto_DepositoConta4 As String = (From item In formasPagamentoConfig _
-                                              Where item.pagtoID = 5 AndAlso item.formaPagtoFieldName = "DepositoConta4" _
+                                              Where item.pagtoID = PaymentType.Deposito AndAlso item.formaPagtoFieldName = "DepositoConta4" _
                                               Select item.formaPagtoFieldValue).FirstOrDefault
 
         Dim pagto_DepositoBanco5 As String = (From item In formasPagamentoConfig _
-                                              Where item.pagtoID = 5 AndAlso item.formaPagtoFieldName = "DepositoBanco5" _
+                                              Where item.pagtoID = PaymentType.Deposito AndAlso item.formaPagtoFieldName = "DepositoBanco5" _
                                               Select item.formaPagtoFieldValue).FirstOrDefault
 
         Dim pagto_DepositoAgencia5 As String = (From item In formasPagamentoConfig _
-                                                Where item.pagtoID = 5 AndAlso item.formaPagtoFieldName = "DepositoAgencia5" _
+                                                Where item.pagtoID = PaymentType.Deposito AndAlso item.formaPagtoFieldName = "DepositoAgencia5" _
                                                 Select item.formaPagtoFieldValue).FirstOrDefault
 
         Dim pagto_DepositoConta5 As String = (From item In formasPagamentoConfig _
-                                              Where item.pagtoID = 5 AndAlso item.formaPagtoFieldName = "DepositoConta5" _
+                                              Where item.pagtoID = PaymentType.Deposito AndAlso item.formaPagtoFieldName = "DepositoConta5" _
                                               Select item.formaPagtoFieldValue).FirstOrDefault
 
         Dim loja_InternetAddress As String = String.Empty
