@@ -300,10 +300,9 @@ Public Class Hash
             If Not useHexa Then
                 returnString = Convert.ToBase64String(hashvalue)
             Else
-                Dim byteHash() As Byte = hashvalue
-                Dim lenBytes As Integer = byteHash.Length - 1
+                Dim lenBytes As Integer = hashvalue.Length - 1
                 For i As Integer = 0 To lenBytes
-                    hexaMe.Append(byteHash(i).ToString("x2"))
+                    hexaMe.Append(hashvalue(i).ToString("x2"))
                 Next
                 returnString = hexaMe.ToString
             End If
