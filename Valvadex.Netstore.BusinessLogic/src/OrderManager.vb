@@ -126,12 +126,12 @@ Public Class OrderManager
         m_ErrorMessage = String.Empty
 
         Using dc As NetstoreObjectsDataContext = New NetstoreObjectsDataContext()
-            Dim itemId As Int64
+            Dim finishedItems As Int64
 
             Try
-                itemId = (From p In dc.Tb_Pedidos_Itens Where p.pedidoID = _orderID And p.itemPedidoFinalizado = True Select foundItemID = p.itemID).Count()
+                finishedItems = (From p In dc.Tb_Pedidos_Itens Where p.pedidoID = _orderID And p.itemPedidoFinalizado = True Select foundItemID = p.itemID).Count()
                 Dim totalItems As Int64 = (From p In dc.Tb_Pedidos_Itens Where p.pedidoID = _orderID Select p).Count()
-                If itemId > 0 AndAlso itemId = totalItems Then
+                If finishedItems > 0 AndAlso finishedItems = totalItems Then
                     Return True
                 Else
                     Return False
