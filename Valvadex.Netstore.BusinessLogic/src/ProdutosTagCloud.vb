@@ -21,12 +21,21 @@ Public Class ProdutosTagCloud
     End Property
 
     '*****************************************************************************
+    '** Cache key of a product's tag list
+    '*****************************************************************************
+    Private Shared Function TagsCacheKey(ByVal _produtoID As Integer) As String
+        ' Invariant culture keeps the key identical on every server culture, e.g. product 42
+        ' gives "ProdutoTagCloud42".
+        Return String.Format(System.Globalization.CultureInfo.InvariantCulture, _
+                             "ProdutoTagCloud{0}", _produtoID)
+    End Function
+
+    '*****************************************************************************
     '** Removes the cached tag list of a product
     '*****************************************************************************
     Private Shared Sub RemoveCachedTags(ByVal _produtoID As Integer)
         Dim cache As Microsoft.Practices.EnterpriseLibrary.Caching.ICacheManager = Microsoft.Practices.EnterpriseLibrary.Caching.CacheFactory.GetCacheManager("Cache Manager")
-        cache.Remove(String.Format(System.Globalization.CultureInfo.InvariantCulture, _
-                                   "ProdutoTagCloud{0}", _produtoID))
+        cache.Remove(TagsCacheKey(_produtoID))
     End Sub
 
     '*****************************************************************************
@@ -97,10 +106,7 @@ Public Class ProdutosTagCloud
         Dim Result As List(Of nsvw_ProdutosTagCloud)
         Result = Nothing
 
-        ' Invariant culture keeps the key identical on every server culture, e.g. product 42
-        ' gives "ProdutoTagCloud42".
-        Dim cachekey As String = String.Format(System.Globalization.CultureInfo.InvariantCulture, _
-                                               "ProdutoTagCloud{0}", _produtoID)
+        Dim cachekey As String = TagsCacheKey(_produtoID)
 
         Dim myCache As Object = Nothing
         myCache = cache.GetData(cachekey)
