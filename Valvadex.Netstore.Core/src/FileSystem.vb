@@ -296,7 +296,7 @@ Public NotInheritable Class FileSystem
             ' counter is appended with no separator. Worked example: in a year ending in 4, one
             ' day and one minute into the year is 86,460 seconds, hex 151BC, so with no prefix and
             ' ext "txt" the first attempt gives 4151BC0.txt and the next 4151BC1.txt.
-            name = prefix & Now.Year.ToString(System.Globalization.CultureInfo.InvariantCulture).Substring(3, 1) & Hex(DateDiff(DateInterval.Second, CDate("1 Jan " & Now.Year.ToString(CultureInfo.InvariantCulture)), Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)) & Hex(attempts) & "." & ext
+            name = prefix & Now.Year.ToString(System.Globalization.CultureInfo.InvariantCulture).Substring(3, 1) & Hex(DateDiff(DateInterval.Second, New Date(Now.Year, 1, 1), Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)) & Hex(attempts) & "." & ext
             attempts += 1
         Loop Until Not File.Exists(Path.Combine(dir, name))
         ' Nothing is created here, so the name is known to be free only at the moment of the
@@ -330,12 +330,11 @@ Public NotInheritable Class FileSystem
             ' pintMaxLength only sets the reader's buffer size; ReadToEnd still returns the whole
             ' file whatever its length.
             If pintMaxLength > 0 Then
-                ' ASCII decoding turns every byte above 127 into '?', and with byte order mark
-                ' detection off a UTF-8 mark shows up as '?' characters too, so accented text does
-                ' not round-trip.
-                srIn = New StreamReader(fsIn, System.Text.Encoding.ASCII, False, pintMaxLength)
+                ' The text is read as UTF-8, the encoding this class's writers use; a UTF-8 byte
+                ' order mark is skipped.
+                srIn = New StreamReader(fsIn, System.Text.Encoding.UTF8, False, pintMaxLength)
             Else
-                srIn = New StreamReader(fsIn, System.Text.Encoding.ASCII, False)
+                srIn = New StreamReader(fsIn, System.Text.Encoding.UTF8, False)
             End If
 
             Return srIn.ReadToEnd()
@@ -415,8 +414,7 @@ Public NotInheritable Class FileSystem
         Dim swTextWriter As StreamWriter
 
         ' The file is opened outside the Try, so if opening fails there is nothing to close.
-        ' StreamWriter writes UTF-8 without a byte order mark, which ReadTextFile does not read
-        ' back for non-ASCII characters.
+        ' StreamWriter writes UTF-8 without a byte order mark, as ReadTextFile reads it back.
         swTextWriter = New StreamWriter(IO.File.Open(pstrFilePath, pintMode, pAccess))
 
         ' Start writting the text to the file

@@ -27,6 +27,8 @@ Public Class FileSystemTests
         Files.RenameFile(P("dst", "c.txt"), "d.txt")
 
         Assert.Equal("pedido 12", Files.ReadTextFile(P("dst", "d.txt"), 4))
+        Files.WriteTextToFile(P("acento.txt"), "ação nº 12")
+        Assert.Equal("ação nº 12", Files.ReadTextFile(P("acento.txt"), 0))
         Assert.Equal({1, 2, 3}, Files.ReadBinaryFile(P("dst", "sub", "b.bin")).Select(Function(b) CInt(b)))
         Assert.False(File.Exists(P("dst", "c.txt")))
         Assert.Equal(21, Files.GetDirectorySize(P("dst"), True))
@@ -105,8 +107,15 @@ Public Class FileSystemTests
         Dim second = Files.GetUniqueFileName(root, "txt")
         Assert.NotEqual(first, second)
         Assert.False(File.Exists(second))
-        Dim prefixed = Path.GetFileName(Files.GetUniqueFileName(root, "nf", "xml"))
-        Assert.Matches("^nf" & (Now.Year Mod 10) & "[0-9A-F]+\.xml$", prefixed)
+        ' A culture whose calendar is not the Gregorian one still gets a name.
+        Dim culture = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("ar-SA")
+        Try
+            Dim prefixed = Path.GetFileName(Files.GetUniqueFileName(root, "nf", "xml"))
+            Assert.Matches("^nf" & (Now.Year Mod 10) & "[0-9A-F]+\.xml$", prefixed)
+        Finally
+            Thread.CurrentThread.CurrentCulture = culture
+        End Try
     End Sub
 
 End Class
