@@ -371,11 +371,12 @@ Public Class ProdutosPrateleira
     ''' Builds a Dynamic LINQ predicate from the search words. Example: "red shoe" with "And"
     ''' gives ( (( produtoNome.Contains("red") And produtoNome.Contains("shoe") ) Or
     ''' produtoNome.Equals("red shoe")) OR (( produtoKeywords.Contains("red") And
-    ''' produtoKeywords.Contains("shoe") ) ) ). A null or empty input returns an empty string.
+    ''' produtoKeywords.Contains("shoe") ) ) ). An input with no word of two or more characters
+    ''' returns " true ", so the search keeps every product of the department.
     ''' </summary>
     Private Shared Function BuildDynamicLikeProductName(ByVal _queryWords As String, ByVal _operand As String) As String
-        If String.IsNullOrEmpty(_queryWords) Then
-            Return String.Empty
+        If String.IsNullOrEmpty(_queryWords) OrElse Not _queryWords.Split(" "c).Any(Function(w) w.Length > 1) Then
+            Return " true "
         End If
         Dim words As String() = _queryWords.Split(" "c)
         Dim strQueryNome As New StringBuilder()

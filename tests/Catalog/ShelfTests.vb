@@ -57,7 +57,8 @@ Public Class ShelfTests
         Assert.Equal({44}, ProdutosPrateleira.GetSearchListFromCache(1, 5, "a meia", 145, 0, 10, 10, "produtoNome ASC", ProdutosPrateleira.Operand.And).Select(Function(p) p.produtoID))
         Assert.Null(ProdutosPrateleira.GetSearchListFromCache(1, 5, "sapato", 145, 0, 10, 10, "produtoNome ASC", ProdutosPrateleira.Operand.Or))
         Assert.Equal(0, ProdutosPrateleira.TotalRecords)
-        Assert.Throws(Of ApplicationException)(Function() ProdutosPrateleira.GetSearchListFromCache(1, 5, "", 145, 0, 10, 10, "produtoNome ASC", ProdutosPrateleira.Operand.And))
+        Assert.Equal({40, 41, 42, 43, 44}, ProdutosPrateleira.GetSearchListFromCache(1, 5, "", 145, 0, 10, 10, "produtoID ASC", ProdutosPrateleira.Operand.And).Select(Function(p) p.produtoID))
+        Assert.Equal({40, 41, 42, 43, 44}, ProdutosPrateleira.GetSearchListFromCache(1, 5, "a b", 145, 0, 10, 10, "produtoID ASC", ProdutosPrateleira.Operand.Or).Select(Function(p) p.produtoID))
 
         Assert.Null(ProdutosPrateleira.GetListFromCache(2, 5, 145, 0, 10, 10, "produtoID ASC"))
         Assert.Null(ProdutosPrateleira.GetListFromCache(1, 5, 100, 0, 10, 10, "produtoID ASC"))
