@@ -12,10 +12,10 @@ Public Class CustomerManager
 #Region " Private Members "
 
     ''' <summary>
-    ''' One value for the whole class. It holds the message left by the last method that set it,
-    ''' whichever caller that was. Several methods never set it, and some set it only on some paths.
+    ''' One value per thread, so per request. It holds the message left by the last method that set
+    ''' it on this thread. Several methods never set it, and some set it only on some paths.
     ''' </summary>
-    Private Shared m_ErrorMessage As String
+    <ThreadStatic()> Private Shared m_ErrorMessage As String
 
 #End Region
 
@@ -447,6 +447,9 @@ Public Class CustomerManager
 
                 If (_tbCliente IsNot Nothing) Then
 
+                    ' The old code's copy in GetUserProfilerToService's cache goes, so it stops resolving.
+                    CacheFactory.GetCacheManager("Cache Manager").Remove(String.Format(System.Globalization.CultureInfo.InvariantCulture, "UPD-{0}", _tbCliente.clienteAccessControler))
+
                     If (String.IsNullOrEmpty(_accessControler)) Then
                         _tbCliente.clienteAccessControler = Nothing
                     Else
@@ -504,6 +507,8 @@ Public Class CustomerManager
 
                 If (_tbCliente IsNot Nothing) Then
 
+                    ' The old code's copy in GetUserProfilerToService's cache goes, so it stops resolving.
+                    CacheFactory.GetCacheManager("Cache Manager").Remove(String.Format(System.Globalization.CultureInfo.InvariantCulture, "UPD-{0}", _tbCliente.clienteAccessControler))
                     _tbCliente.clienteAccessControler = New Guid(_accessControler)
 
                     dc.SubmitChanges()
@@ -627,9 +632,9 @@ Public Class CustomerManager
     ''' <summary>
     ''' Cached lookup for a service. The entry slides: every read restarts its 10-minute window, so
     ''' it lives as long as it is read at least once every 10 minutes. Changes saved through
-    ''' UpdateItem or the access-code methods do not reach this copy until it expires. Unlike the
-    ''' other personalization loaders, database errors here are not caught and m_ErrorMessage is not
-    ''' touched.
+    ''' UpdateItem do not reach this copy until it expires; the access-code methods remove the old
+    ''' code's copy. Unlike the other personalization loaders, database errors here are not caught
+    ''' and m_ErrorMessage is not touched.
     ''' </summary>
     Public Shared Function GetUserProfilerToService(ByVal _accessControler As Guid) As UserPersonalizationData
         ' Use the cache manager in this application block that is configured in the configuration file.

@@ -136,6 +136,13 @@ Public Class CustomerTests
         Assert.Null(CustomerManager.GetPersonalizationByAccessControler(code))
         Assert.Equal("Cliente não encontrado.", CustomerManager.ErrorMessage)
         Assert.Equal(DBNull.Value, Scalar("SELECT clienteAccessControler FROM Tb_Clientes"))
+        Assert.Null(CustomerManager.GetUserProfilerToService(code))
+
+        ' Another request succeeding meanwhile leaves this request's message in place.
+        Dim request As New Threading.Thread(Sub() CustomerManager.UpdateAccessControler(id, Guid.NewGuid().ToString()))
+        request.Start()
+        request.Join()
+        Assert.Equal("Cliente não encontrado.", CustomerManager.ErrorMessage)
     End Sub
 
     <Fact>
@@ -165,6 +172,8 @@ Public Class CustomerTests
             Assert.Equal(Date.MinValue, personalization.ClienteNascimento)
         Next
         Assert.Null(CustomerManager.GetUserProfilerToService(Guid.NewGuid()))
+        Assert.True(CustomerManager.UpdateAccessControler(id, Guid.NewGuid().ToString()))
+        Assert.Null(CustomerManager.GetUserProfilerToService(code))
     End Sub
 
     <Fact>
